@@ -63,12 +63,12 @@ Public Class FileTransfer
             Dim FS As New FileStream(File.FullName, FileMode.Open, FileAccess.Read, FileShare.Read, Me.BufferSize)
             BytesTotal = FS.Length
 
+            If DestinationFileName Is Nothing Then DestinationFileName = Path.GetFileName(File.FullName)
             If Me.IsConnected Then Me.Close("Starting new file transfer", True)
             Me.Connect(Ixbetix.Communication.Connection.Modules.FileTransfer, GeneratePreBuffer(Types.ClientToServer, BytesTotal, DestinationBase, DestinationDirectory, DestinationFileName))
 
             'Send the file
             If IsConnected = True Then
-                If DestinationFileName Is Nothing Then DestinationFileName = Path.GetFileName(File.FullName)
 
                 'Create thread and send the file
                 Dim BeginFileSendDelegater As New BeginFileSendDelegate(AddressOf BeginFileSend)

@@ -23,7 +23,7 @@ Public Class UDPIPRetriever
 
         client.BeginReceive(AddressOf UDPCaster_EndReceive, stateObject)
         Dim sendBuffer As Byte() = System.Text.Encoding.Default.GetBytes("IxbetixServerIP")
-        client.Send(sendBuffer, sendBuffer.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Broadcast, 7832)) 'Broadcast this message to the server
+        client.Send(sendBuffer, sendBuffer.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse(My.Settings.BroadcastAddress), 7832)) 'Broadcast this message to the server
 
         System.Threading.Thread.Sleep(2000)
 
