@@ -1,25 +1,18 @@
-''' <summary>What the updater starts after updating: writes a marker beside itself.</summary>
+''' <summary>What the updater starts after updating: writes a marker beside itself; with "wait" it stays running as the caller.</summary>
 Public Module ClientProgram
-    Public Sub Main()
+    Public Sub Main(ByVal args() As String)
+        If args.Length > 0 AndAlso args(0) = "wait" Then Threading.Thread.Sleep(60000) : Return
         File.WriteAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "client-started.txt"), "started")
     End Sub
 End Module
 
 Public Class UpdatingTests
     Private Shared ReadOnly UpdateExe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../001_Update/src/bin/Debug/net48/Update.exe"))
+    Private Shared ReadOnly ClientSource As String = GetType(UpdatingTests).Assembly.Location
 
-    <Fact>
-    Public Sub AppliesPendingUpdateSkipsUsersAndStartsClient()
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "update-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Path.Combine(dir, "Data", "Deep"))
-        Directory.CreateDirectory(Path.Combine(dir, "Users"))
-        File.WriteAllText(Path.Combine(dir, "Data", "Deep", "a.txt.slt"), "new")
-        File.WriteAllText(Path.Combine(dir, "Data", "Deep", "a.txt"), "old")
-        File.WriteAllText(Path.Combine(dir, "Data", "b.dat.slt"), "b")
-        File.WriteAllText(Path.Combine(dir, "Users", "u.txt.slt"), "user")
-        File.Copy(GetType(UpdatingTests).Assembly.Location, Path.Combine(dir, "Client.exe.slt"))
-
-        Dim psi As New ProcessStartInfo("mono", """" & UpdateExe & """") With {.WorkingDirectory = dir, .UseShellExecute = False}
+    ''' <summary>Runs Update.exe in the folder and tells whether the Client.exe it holds was started.</summary>
+    Private Shared Function RunUpdate(ByVal dir As String, ByVal arguments As String) As Boolean
+        Dim psi As New ProcessStartInfo("mono", """" & UpdateExe & """ " & arguments) With {.WorkingDirectory = dir, .UseShellExecute = False}
         Using p As Process = Process.Start(psi)
             Assert.True(p.WaitForExit(60000), "Update.exe did not exit")
         End Using
@@ -28,14 +21,49 @@ Public Class UpdatingTests
         While Not File.Exists(marker) AndAlso sw.ElapsedMilliseconds < 30000
             Threading.Thread.Sleep(200)
         End While
+        Return File.Exists(marker)
+    End Function
 
-        Assert.True(File.Exists(marker), "Client.exe was not started")
+    Private Shared Function NewFolder() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "update-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        File.Copy(ClientSource, Path.Combine(dir, "Client.exe.slt"))
+        Return dir
+    End Function
+
+    <Fact>
+    Public Sub AppliesPendingUpdateSkipsUsersAndStartsClient()
+        Dim dir As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(dir, "Data", "Deep"))
+        Directory.CreateDirectory(Path.Combine(dir, "Users"))
+        File.WriteAllText(Path.Combine(dir, "Data", "Deep", "a.txt.slt"), "new")
+        File.WriteAllText(Path.Combine(dir, "Data", "Deep", "a.txt"), "old")
+        File.WriteAllText(Path.Combine(dir, "Data", "b.dat.slt"), "b")
+        File.WriteAllText(Path.Combine(dir, "Users", "u.txt.slt"), "user")
+
+        Assert.True(RunUpdate(dir, ""), "Client.exe was not started")
         Assert.Equal("new", File.ReadAllText(Path.Combine(dir, "Data", "Deep", "a.txt")))
         Assert.False(File.Exists(Path.Combine(dir, "Data", "Deep", "a.txt.slt")))
         Assert.Equal("b", File.ReadAllText(Path.Combine(dir, "Data", "b.dat")))
         Assert.True(File.Exists(Path.Combine(dir, "Users", "u.txt.slt")))
         Assert.False(File.Exists(Path.Combine(dir, "Users", "u.txt")))
         Assert.False(File.Exists(Path.Combine(dir, "Client.exe.slt")))
+        Directory.Delete(dir, True)
+    End Sub
+
+    ''' <summary>The caller runs as a process named Client: a copy of the mono binary, since Mono names a process by its executable.</summary>
+    <Fact>
+    Public Sub EndsTheCallerGivenByItsProcessId()
+        Dim dir As String = NewFolder()
+        Dim monoCopy As String = Path.Combine(dir, "caller", "Client")
+        Directory.CreateDirectory(Path.GetDirectoryName(monoCopy))
+        File.Copy("/proc/self/exe", monoCopy)
+        Process.Start("chmod", "+x """ & monoCopy & """").WaitForExit()
+        Using caller As Process = Process.Start(New ProcessStartInfo(monoCopy, """" & ClientSource & """ wait") With {.UseShellExecute = False})
+            Threading.Thread.Sleep(1000)
+            Assert.True(RunUpdate(dir, caller.Id.ToString()), "Client.exe was not started")
+            Assert.True(caller.WaitForExit(5000), "the caller was not ended")
+        End Using
         Directory.Delete(dir, True)
     End Sub
 End Class
