@@ -191,6 +191,7 @@ Public Class FileTransfer
                 If DirectoryI.Exists = False Then DirectoryI.Create()
 
                 If IO.File.Exists(Me.File.FullName) Then IO.File.Delete(Me.File.FullName)
+                Me.TemporaryFile.Refresh() 'Mono's MoveTo trusts the cached Exists, read before the file was written
                 Me.TemporaryFile.MoveTo(Me.File.FullName)
                 State = States.Done
                 Exit Sub
