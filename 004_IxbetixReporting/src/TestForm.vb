@@ -83,8 +83,16 @@ Public Class TestForm
 
         fInfo = New System.IO.FileInfo("Reports\Daily.pdf")
 
-        ' The period type, 0 and both picker values are passed in this order.
-        custReport = InformativeReport.GenerateReport([type], 0, dttStart.Value, dttEnd.Value)
+        ' The period type, the parts to show (here every part, ten rows a list) and both picker
+        ' values are passed in this order.
+        Dim Views As New InformativeReport.ViewStates
+        Views.KeyFigures = True : Views.Employees = True : Views.Utilization = True : Views.UtilizationHours = True
+        Views.UtilizationUsers = True : Views.FinancialTotalRevenue = True : Views.FinancialCustomers = True
+        Views.FinancialProducts = True : Views.FinancialOffers = True : Views.FinancialPRoductsNotSold = True
+        Views.MostPopularGames = True : Views.LeastUsedGames = True : Views.GamesLicenseInfo = True
+        Views.TechnicalOverview = True : Views.StockReport = True
+        Views.NumMostPopularGames = 10 : Views.NumLeastPopular = 10 : Views.NumCustomers = 10 : Views.NumProducts = 10 : Views.NumOffers = 10
+        custReport = InformativeReport.GenerateReport([type], Views, dttStart.Value, dttEnd.Value)
 
         CRVDailyReport.ReportSource = custReport
 
