@@ -1,11 +1,14 @@
 ' Example host of IxbetixCommon. Start the vendor server stand-in first (README), then:
-'   MONO_IOMAP=all mono IxbetixCommonExample.exe
-' App.config points the v40 URL setting at the stand-in (127.0.0.1:18040).
+'   http_proxy=http://127.0.0.1:18040 MONO_IOMAP=all mono IxbetixCommonExample.exe
+' App.config points the v40 URL setting at the stand-in (127.0.0.1:18040); http_proxy sends the
+' fixed vendor URLs (help file, manual, support search) to it. It prints a few v40 answers, then
+' opens HostForm with the unhandled-exception manager installed.
 Imports Ixbetix.Common.Release40
 
 Public Module Program
 
     Public Sub Main()
+        Ixbetix.Common.ExceptionHandler.UnhandledExceptionManager.Install()
         Dim service As New v40
         Console.WriteLine("v40 service: " & service.Url)
         Dim key() As Byte = Nothing
@@ -20,6 +23,7 @@ Public Module Program
         For Each row As System.Data.DataRow In service.ApplicationListForSearch("", "Games").Tables(0).Rows
             Console.WriteLine("ApplicationListForSearch(Games): " & CStr(row("Name")))
         Next
+        Application.Run(New HostForm)
     End Sub
 
 End Module
