@@ -829,14 +829,15 @@ Public Class InformativeReport
         Dim dt As DataTable
         Dim DataRow As DataRow
 
-        ' The Weekday function numbers days 1 for Sunday through 7 for Saturday; each session adds
-        ' TotalMinutes / 60 hours to its day.
-        dt = OpenDataTable("SELECT Weekday([StartDateTime]) AS WeekDayTemp, " & _
+        ' Access's Weekday and MySQL's DayOfWeek number days 1 for Sunday through 7 for Saturday;
+        ' each session adds TotalMinutes / 60 hours to its day.
+        Dim WeekdayFunction As String = If(Classes.Database.CurrentDatabaseType = Classes.Database.DatabaseType.Access, "Weekday", "DayOfWeek")
+        dt = OpenDataTable("SELECT " & WeekdayFunction & "([StartDateTime]) AS WeekDayTemp, " & _
                                 "Sum([TotalMinutes]/60) AS Hours " & _
                                 "FROM StatisticsMain  " & _
                                 "WHERE((" & _
                                  Classes.Database.SQL.GetDateBefore("StatisticsMain.StartDateTime", edate) & ")) " & _
-                                "GROUP BY Weekday([StartDateTime])")
+                                "GROUP BY " & WeekdayFunction & "([StartDateTime])")
 
         '//////////////// Adding weekday-name //////////////////////////////
         dt.Columns.Add("Weekday")
@@ -1019,7 +1020,7 @@ Public Class InformativeReport
     ''' </summary>
     Private Shared Function GetTotalUsersUpToDate(ByVal edate As Date) As DataTable
 
-        Return OpenDataTable("SELECT Count(Users.ID) AS Total, Usergroups.Name AS UserGroupName FROM UserGroups " & _
+        Return OpenDataTable("SELECT Count(Users.ID) AS Total, Usergroups.Name AS UserGroupName FROM Usergroups " & _
                              "INNER JOIN Users ON Usergroups.ID = Users.UsergroupID " & _
                              "WHERE ((" & _
                                Classes.Database.SQL.GetDateBefore("Users.CreatedDateTime", edate) & ") " & _

@@ -26,9 +26,9 @@ Public Class OffersReport
 
         SD = "Day([FinancialTransactions.Date]) & '-' & Month([FinancialTransactions.Date]) & '-' & Year([FinancialTransactions.Date]) AS [Date]"
 
-        ' Active = -1 matches the numeric form of True. Rows are sorted by group name only, so
+        ' Only active offers appear (True is -1 on Access and 1 on MySQL). Rows are sorted by group name only, so
         ' offers within one group come back in no set order.
-        dtOffers = OpenDataTable("SELECT ProductGroups.Name AS GroupName, Offers.Name AS OfferName, Offers.DefaultPrice FROM Offers INNER JOIN ProductGroups ON Offers.GroupID = ProductGroups.ID WHERE(((Offers.Active) = -1)) ORDER BY ProductGroups.Name")
+        dtOffers = OpenDataTable("SELECT ProductGroups.Name AS GroupName, Offers.Name AS OfferName, Offers.DefaultPrice FROM Offers INNER JOIN ProductGroups ON Offers.GroupID = ProductGroups.ID WHERE(((Offers.Active) = True)) ORDER BY ProductGroups.Name")
 
         tblMain = New DataSets.tblAllOffersDataTable
         AddRows(dtOffers, tblMain, True)

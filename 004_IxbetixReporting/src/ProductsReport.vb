@@ -25,8 +25,8 @@ Public Class ProductsReport
 
         SD = "Day([FinancialTransactions.Date]) & '-' & Month([FinancialTransactions.Date]) & '-' & Year([FinancialTransactions.Date]) AS [Date]"
 
-        ' Active = -1 is the numeric form of True, so only active products appear.
-        dtProducts = OpenDataTable("SELECT ProductGroups.Name AS GroupName, Products.Name AS ProductName, Products.DefaultPrice FROM Products INNER JOIN ProductGroups ON Products.GroupID = ProductGroups.ID WHERE(((Products.Active) = -1)) ORDER BY ProductGroups.Name, Products.Name")
+        ' Only active products appear (True is -1 on Access and 1 on MySQL).
+        dtProducts = OpenDataTable("SELECT ProductGroups.Name AS GroupName, Products.Name AS ProductName, Products.DefaultPrice FROM Products INNER JOIN ProductGroups ON Products.GroupID = ProductGroups.ID WHERE(((Products.Active) = True)) ORDER BY ProductGroups.Name, Products.Name")
 
         tblMain = New DataSets.tblAllProductsDataTable
         AddRows(dtProducts, tblMain, True)

@@ -1,0 +1,31 @@
+-- The Ixbetix server's tables and columns that the reports read, for MariaDB (MySQL).
+-- Create it in an empty database: mysql DATABASE < Schema.sql
+CREATE TABLE Usergroups (ID INT PRIMARY KEY, Name VARCHAR(100));
+CREATE TABLE Users (ID INT PRIMARY KEY, Username VARCHAR(100), UsergroupID INT, CreatedDateTime DATETIME, AccountStatus TINYINT(1) DEFAULT 0);
+CREATE TABLE Employees (ID INT PRIMARY KEY, Username VARCHAR(100));
+CREATE TABLE ProductGroups (ID INT PRIMARY KEY, Name VARCHAR(100));
+CREATE TABLE Products (ID INT PRIMARY KEY, Name VARCHAR(100), GroupID INT, DefaultPrice DOUBLE DEFAULT 0, CostPrice DOUBLE DEFAULT 0,
+  Active TINYINT(1) DEFAULT 1, Print TINYINT(1) DEFAULT 0, Discount TINYINT(1) DEFAULT 0,
+  Stock INT DEFAULT 0, StockWarning INT DEFAULT -1, StockEnabled TINYINT(1) DEFAULT 0);
+CREATE TABLE Offers (ID INT PRIMARY KEY, Name VARCHAR(100), GroupID INT, DefaultPrice DOUBLE DEFAULT 0, CostPrice DOUBLE DEFAULT 0, Active TINYINT(1) DEFAULT 1);
+CREATE TABLE FinancialTransactions (ID INT PRIMARY KEY, Date DATETIME, UserID INT, EmployeeID INT, AdministratorID INT,
+  PayType INT, DepositType INT DEFAULT 0, TotalAmount DOUBLE DEFAULT 0);
+CREATE TABLE FinancialProducts (ID INT PRIMARY KEY, TransactionID INT DEFAULT -1, ProductID INT, EmployeeID INT, DateAdded DATETIME,
+  Number INT DEFAULT 1, TotalPrice DOUBLE DEFAULT 0, Tax1 DOUBLE DEFAULT 0, Tax2 DOUBLE DEFAULT 0, Tax3 DOUBLE DEFAULT 0,
+  Paid INT DEFAULT 0, CustomPriceUsed TINYINT(1) DEFAULT 0);
+CREATE TABLE FinancialOffers (ID INT PRIMARY KEY, TransactionID INT DEFAULT -1, OfferID INT, EmployeeID INT, DateAdded DATETIME,
+  SpecialTimeMinutes INT DEFAULT 0, TotalPrice DOUBLE DEFAULT 0, Tax1 DOUBLE DEFAULT 0, Tax2 DOUBLE DEFAULT 0, Tax3 DOUBLE DEFAULT 0,
+  Paid INT DEFAULT 0, CustomPriceUsed TINYINT(1) DEFAULT 0);
+CREATE TABLE FinancialTime (ID INT PRIMARY KEY, TransactionID INT, UserID INT, Minutes INT DEFAULT 0, TotalPrice DOUBLE DEFAULT 0,
+  Tax1 DOUBLE DEFAULT 0, Tax2 DOUBLE DEFAULT 0, Tax3 DOUBLE DEFAULT 0, Paid INT DEFAULT 0);
+CREATE TABLE ApplicationCategories (ID INT PRIMARY KEY, Name VARCHAR(100), CategoryID INT);
+CREATE TABLE Applications (ID INT PRIMARY KEY, Name VARCHAR(100), CategoryID INT, Type INT);
+CREATE TABLE StatisticsMain (ID INT PRIMARY KEY, UserID INT, StartDateTime DATETIME, TotalMinutes INT DEFAULT 0);
+CREATE TABLE StatisticsApplicationDetails (ID INT PRIMARY KEY, MainID INT, ApplicationID INT, Minutes INT DEFAULT 0);
+CREATE TABLE StatisticsTraffic (ID INT PRIMARY KEY, DateAdded DATETIME, Percentage INT);
+CREATE TABLE LicenseSetups (ID INT PRIMARY KEY, Name VARCHAR(100));
+CREATE TABLE LicenseSetupsLog (ID INT PRIMARY KEY, LicenseSetupID INT, DateReached DATETIME);
+CREATE TABLE ComputerErrorReports (ID INT PRIMARY KEY, ComputerID INT, Description VARCHAR(255), LastProgressDate DATETIME, Progress INT);
+CREATE TABLE LogEmployeesWork (ID INT PRIMARY KEY, EmployeeID INT, StartDateTime DATETIME, Minutes INT DEFAULT 0);
+CREATE TABLE Log (ID INT PRIMARY KEY, DateTime DATETIME, EmployeeID INT, UserID INT, Message VARCHAR(255), StandardMessageID INT DEFAULT 0,
+  LogTypeID INT, UserBalance DOUBLE, UserTransactionID INT);
