@@ -186,6 +186,7 @@ Namespace SoftwareFX.ChartFX
             g.DrawRectangle(Pens.Gray, plot)
             If AxisY.Visible Then
                 Dim stepY As Double = If(AxisY.Step > 0, AxisY.Step, (max - min) / 5)
+                If AxisY.Step <= 0 AndAlso AxisY.LabelsFormat.Decimals = 0 AndAlso AxisY.LabelsFormat.Format <> AxisFormat.Percentage Then stepY = Math.Max(1, Math.Ceiling(stepY))
                 Dim v As Double = min
                 While v <= max + stepY / 1000
                     g.DrawString(AxisY.Label(v), Font, Brushes.Black, bounds.X + 2, yOf(v) - Font.Height \ 2)
@@ -210,10 +211,12 @@ Namespace SoftwareFX.ChartFX
                     Next
                 End If
                 If AxisX.Visible Then
-                    Dim fmt As New StringFormat
-                    If AxisX.LabelAngle = 90 Then fmt.FormatFlags = StringFormatFlags.DirectionVertical
                     For i As Integer = 0 To labels.Count - 1
-                        g.DrawString(labels(i), Font, Brushes.Black, plot.Left + slot * i + slot / 3, plot.Bottom + 4, fmt)
+                        Dim state As Drawing2D.GraphicsState = g.Save()
+                        g.TranslateTransform(plot.Left + slot * i + slot / 2, plot.Bottom + 4)
+                        g.RotateTransform(AxisX.LabelAngle)
+                        g.DrawString(labels(i), Font, Brushes.Black, 0, -Font.Height \ 2)
+                        g.Restore(state)
                     Next
                 End If
             End If
