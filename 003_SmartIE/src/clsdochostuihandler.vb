@@ -86,6 +86,14 @@ Partial Public Class clsDocHostUIHandler
         Return clsDocHostUIHandler.S_OK
     End Function
 
+    ''' <summary>
+    ''' The timer callback of ShowContextMenu: hands the menu id, point and reserved objects on to the form's
+    ''' ShowContextMenu on the form's thread.
+    ''' </summary>
+    Private Sub ShowContextMenuOnParent(ByVal state As Object)
+        Parent.Invoke(New delShowContextMenu(AddressOf Parent.ShowContextMenu), CType(state, Object()))
+    End Sub
+
     Public Function TranslateAccelerator(ByRef lpMsg As clsIDoc.MSG, ByRef pguidCmdGroup As System.Guid, ByVal nCmdID As Integer) As Integer Implements clsIDoc.IDocHostUIHandler.TranslateAccelerator
         Return clsDocHostUIHandler.S_FALSE
     End Function

@@ -604,7 +604,7 @@ Public Class frmMain
             Next
         End With
 
-        Dim FavoritesDir As New DirectoryInfo(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Favorites))
+        Dim FavoritesDir As New DirectoryInfo(modMain.FavoritesFolder)
         For Each F As FileInfo In FavoritesDir.GetFiles
             Dim INI As New clsINIReader(F.FullName)
             'Favorites
@@ -851,6 +851,13 @@ Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' The link that the element under the cursor (objActiveBrowserObject) is, else Nothing.
+    ''' </summary>
+    Private Function GetActiveBrowserObjectAnchorLink() As mshtml.HTMLAnchorElement
+        Return TryCast(objActiveBrowserObject, mshtml.HTMLAnchorElement)
+    End Function
+
     Private Sub webBrowser_PropertyChange(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_PropertyChangeEvent) Handles webBrowser.PropertyChange
 
     End Sub
@@ -871,6 +878,11 @@ Public Class frmMain
         If Not URLIsValid(e.uRL.ToString) Then
             e.cancel = True
             MessageBox.Show("The entered URL is not valid." & Environment.NewLine & "Please try again.", "Invalid URL", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        ElseIf webBrowser.LocationURL <> "" Then
+            ' The page being left becomes the newest of the back button's history items.
+            Dim H As New DevComponents.DotNetBar.ButtonItem("mHistoryItem", webBrowser.LocationName)
+            H.Tag = webBrowser.LocationURL
+            DotNetBarMenu.Bars("barStandard").Items("mBack").SubItems.Insert(0, H)
         End If
 
     End Sub
