@@ -67,6 +67,16 @@ Namespace Global.AxSHDocVw
             objDocument = New mshtml.DocumentProxy(D).GetTransparentProxy
         End Sub
 
+        ''' <summary>
+        ''' Under Mono the X server reports each change of the control's window again later, at times with a size
+        ''' since replaced, which the host would take for the page resizing its window: the control keeps the size
+        ''' it is given and leaves those reports out (WM_WINDOWPOSCHANGED).
+        ''' </summary>
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            If m.Msg = &H47 Then Return
+            MyBase.WndProc(m)
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 

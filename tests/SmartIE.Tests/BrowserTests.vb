@@ -89,9 +89,9 @@ Public Class UI
         Return Run(Function() Application.OpenForms.OfType(Of T).FirstOrDefault(Match))
     End Function
 
-    ''' <summary>Raises a control's protected input event (OnKeyDown, OnMouseUp) as the user's key or click does.</summary>
+    ''' <summary>Raises a control's protected event (OnKeyDown, OnMouseUp, OnLinkClicked) as the user's key or click does.</summary>
     Public Shared Sub Raise(ByVal C As Control, ByVal Method As String, ByVal E As EventArgs)
-        Run(Sub() GetType(Control).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, New Object() {E}))
+        Run(Sub() C.GetType.GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, New Object() {E}))
     End Sub
 
 End Class
@@ -195,6 +195,90 @@ Public Class BrowserTests
         Assert.False(UI.Run(Function() frm.StatusBar1.Visible))
         Click(StatusBar)
         Assert.True(UI.Run(Function() frm.StatusBar1.Visible))
+    End Sub
+
+    Private Shared Function PagePart(ByVal F As SmartIE.frmMain, ByVal Text As String) As Control
+        Return UI.Run(Function() F.webBrowser.Controls(0).Controls.Cast(Of Control).First(Function(C) C.Text = Text))
+    End Function
+
+    Private Shared Function OtherWindow(ByVal F As SmartIE.frmMain, ByVal URL As String) As SmartIE.frmMain
+        UI.WaitFor(Function() UI.OpenForm(Of SmartIE.frmMain)(Function(W) W IsNot F AndAlso W.Visible AndAlso W.webBrowser.LocationURL = URL) IsNot Nothing, "a new window at " & URL)
+        Return UI.OpenForm(Of SmartIE.frmMain)(Function(W) W IsNot F)
+    End Function
+
+    ''' <summary>
+    ''' The size a window given that size before it is first shown has once shown: Mono scales the designer's
+    ''' AutoScaleBaseSize to its own fonts.
+    ''' </summary>
+    Private Shared Function ShownSize(ByVal Size As Size) As Size
+        Dim F As Form = UI.Run(Function() New Form With {.AutoScaleBaseSize = New Size(5, 13), .Size = Size})
+        UI.Run(Sub() F.Show())
+        Threading.Thread.Sleep(1000)
+        Return UI.Run(Function()
+                          F.Close()
+                          Return F.Size
+                      End Function)
+    End Function
+
+    <Fact>
+    Public Sub FavoritesAreListedOpenedAndAdded()
+        Dim strFolder As String = Path.Combine(UI.Favorites, "Favorites")
+        Directory.CreateDirectory(strFolder)
+        File.WriteAllText(Path.Combine(strFolder, "Page B.url"), "[InternetShortcut]" & vbCrLf & "URL=" & UI.Root & "b" & vbCrLf)
+        Dim F As SmartIE.frmMain = NewWindow(SmartIE.frmMain.WindowTypes.NewWindow)
+        Dim Favorites As DevComponents.DotNetBar.BaseItem = Item(F, "barMainMenu", "mFavorites")
+        Click(UI.Run(Function() Favorites.SubItems.Cast(Of DevComponents.DotNetBar.BaseItem).First(Function(I) I.Text = "Page B")))
+        UI.WaitFor(Function() F.webBrowser.LocationURL = UI.Root & "b" AndAlso Not F.webBrowser.Busy, "the favorite's page")
+
+        UI.Post(Sub() Favorites.SubItems("mAddFavorite").RaiseClick())
+        UI.WaitFor(Function() UI.OpenForm(Of SmartIE.frmAddFavorite)(Function(D) D.Visible) IsNot Nothing, "the add-favorite dialog")
+        UI.Run(Sub()
+                   Dim D As SmartIE.frmAddFavorite = UI.OpenForm(Of SmartIE.frmAddFavorite)(Function(X) True)
+                   Assert.Equal("Page B", D.txtName.Text)
+                   D.txtName.Text = "Second"
+                   D.btnOK.PerformClick()
+               End Sub)
+        UI.WaitFor(Function() Favorites.SubItems.Cast(Of DevComponents.DotNetBar.BaseItem).Any(Function(I) I.Text = "Second" AndAlso I.Tag.ToString = UI.Root & "b"), "the added favorite listed")
+        Assert.Equal(UI.Root & "b", New SmartIE.clsINIReader(Path.Combine(strFolder, "Second.url")).ReadString("InternetShortcut", "URL", ""))
+    End Sub
+
+    <Fact>
+    Public Sub NewWindowsKeepTheSizeAndClosingThemCountsDown()
+        Browse(frm, UI.Root & "a")
+        UI.Run(Sub()
+                   frm.WindowState = FormWindowState.Normal
+                   frm.Size = New Size(700, 500)
+               End Sub)
+        Dim intCount As Integer = UI.Run(Function() SmartIE.modMain.WindowCount)
+
+        ' From the menu
+        Click(Item(frm, "barMainMenu", "mFile", "mNewWindow"))
+        Dim F2 As SmartIE.frmMain = OtherWindow(frm, UI.Root & "a")
+        Dim Expected As Size = ShownSize(New Size(700, 500))
+        UI.WaitFor(Function() F2.Size = Expected, "the new window at " & Expected.ToString & ", not " & F2.Size.ToString)
+        Assert.Equal(intCount + 1, UI.Run(Function() SmartIE.modMain.WindowCount))
+        UI.Run(Sub() F2.Close())
+        Assert.Equal(intCount, UI.Run(Function() SmartIE.modMain.WindowCount))
+
+        ' When the page asks for one (a link with target _blank)
+        Dim Link As LinkLabel = CType(PagePart(frm, "B in a new window"), LinkLabel)
+        UI.Raise(Link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+        Dim F3 As SmartIE.frmMain = OtherWindow(frm, UI.Root & "b")
+        UI.WaitFor(Function() F3.Size = Expected, "the new window at " & Expected.ToString & ", not " & F3.Size.ToString)
+        UI.Run(Sub() frm.Close())
+        Assert.Equal(intCount, UI.Run(Function() SmartIE.modMain.WindowCount))
+    End Sub
+
+    <Fact>
+    Public Sub RightClickOnALinkOffersToOpenItInANewWindow()
+        Browse(frm, UI.Root & "a")
+        UI.Raise(PagePart(frm, "Go to B"), "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 3, 3, 0))
+        Dim Menu As DevComponents.DotNetBar.BaseItem = UI.Run(Function() frm.DotNetBarMenu.ContextMenus("mContext5"))
+        UI.WaitFor(Function() Menu.Expanded, "the link's context menu")
+        Assert.True(UI.Run(Function() Menu.SubItems("mOpen").Enabled))
+        Click(UI.Run(Function() Menu.SubItems("mOpenInNewWindow")))
+        OtherWindow(frm, UI.Root & "b")
+        Assert.False(UI.Run(Function() Menu.Expanded))
     End Sub
 
 End Class
