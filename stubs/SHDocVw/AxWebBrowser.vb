@@ -8,7 +8,6 @@ Imports System.Drawing.Printing
 Imports System.Net
 Imports System.Text.RegularExpressions
 Imports System.Linq
-Imports System.Threading
 
 Namespace Global.AxSHDocVw
 
@@ -53,6 +52,7 @@ Namespace Global.AxSHDocVw
         Private bolSelected As Boolean
         Private Client As WebClient
         Private objDocument As Object
+        Private Pending As Tuple(Of String, Integer)
 
         Public Sub New()
             Page.Dock = DockStyle.Fill
@@ -146,8 +146,22 @@ Namespace Global.AxSHDocVw
             End If
         End Sub
 
+        ''' <summary>Like the engine, the control starts navigating once its window exists.</summary>
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            If Pending IsNot Nothing Then
+                Dim P As Tuple(Of String, Integer) = Pending
+                Pending = Nothing
+                Go(P.Item1, P.Item2)
+            End If
+        End Sub
+
         ''' <summary>Step: 0 a new page, -1 back, 1 forward, 2 reload of the current page.</summary>
         Private Sub Go(ByVal URL As String, ByVal HistoryStep As Integer)
+            If Not IsHandleCreated Then
+                Pending = Tuple.Create(URL, HistoryStep)
+                Return
+            End If
             If HistoryStep <> 2 Then
                 Dim E As New DWebBrowserEvents2_BeforeNavigate2Event(Application, URL, 0, "", Nothing, "", False)
                 RaiseEvent BeforeNavigate2(Me, E)
@@ -161,10 +175,10 @@ Namespace Global.AxSHDocVw
             RaiseEvent StatusTextChange(Me, New DWebBrowserEvents2_StatusTextChangeEvent("Opening page " & Target.ToString & "..."))
             RaiseEvent ProgressChange(Me, New DWebBrowserEvents2_ProgressChangeEvent(0, 100))
             If Target.Scheme = "about" Then
-                Loaded(Target, HistoryStep, "")
+                BeginInvoke(New Action(Sub() Loaded(Target, HistoryStep, "")))
                 Return
             End If
-            If SynchronizationContext.Current Is Nothing Then SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
+            If Threading.SynchronizationContext.Current Is Nothing Then Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
             Dim C As New WebClient
             C.Encoding = System.Text.Encoding.UTF8
             Client = C
@@ -277,6 +291,8 @@ Namespace Global.AxSHDocVw
         End Sub
 
         Private Sub Link_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs)
+            ' A right-click asks for the context menu only.
+            If e.Button = MouseButtons.Right Then Return
             Dim L As LinkLabel = CType(sender, LinkLabel)
             Dim A As mshtml.HTMLAnchorElement = CType(L.Tag, mshtml.HTMLAnchorElement)
             If L.Name.ToLower = "_blank" Then
