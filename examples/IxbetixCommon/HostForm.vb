@@ -26,9 +26,9 @@ Public Class HostForm
         Throw New InvalidOperationException("Example failure (amount " & amount.DoubleValue & ")")
     End Sub
 
-    ' The dialog's texts are {keys} for the host to translate; here they are shown as they stand.
+    ' The dialog's texts hold {keys} for the host to translate; here each key is shown without its braces.
     Private Sub Translate(ByRef form As Control)
-        form.Text = form.Text.Trim("{"c, "}"c)
+        form.Text = form.Text.Replace("{", "").Replace("}", "")
         For Each child As Control In form.Controls
             Translate(child)
         Next
