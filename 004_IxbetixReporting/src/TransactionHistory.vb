@@ -64,7 +64,7 @@ Public Class TransactionHistory
         ' Name, and each offer counts as a quantity of 1.
         dtOfferData = OpenDataTable("" _
         & "SELECT " & strDateStr & ", FinancialTransactions.Date AS [Time], Employees.Username, " _
-        & Classes.Database.SQL.GetIf("[OfferID]=-1", Classes.Database.SQL.Concat("'{Fixed Time} ('", "Round([SpecialTimeMinutes] / 60, 1)", "' {hours}'"), "[Name]") & " AS Product, 1 AS QTY, Tax1, Tax2, Tax3, FinancialTransactions.TotalAmount " _
+        & Classes.Database.SQL.GetIf("[OfferID]=-1", Classes.Database.SQL.Concat("'{Fixed Time} ('", "Round([SpecialTimeMinutes] / 60, 1)", "' {hours})'"), "[Name]") & " AS Product, 1 AS QTY, Tax1, Tax2, Tax3, FinancialTransactions.TotalAmount " _
         & "FROM ((Employees INNER JOIN FinancialTransactions ON Employees.ID = FinancialTransactions.EmployeeID) INNER JOIN FinancialOffers ON FinancialTransactions.ID = FinancialOffers.TransactionID) LEFT JOIN Offers ON FinancialOffers.OfferID = Offers.ID " _
         & "WHERE " & Classes.Database.SQL.GetDateBetween("FinancialTransactions.Date", StartDate, EndDate) & strFilteringCriteria & "" _
         )

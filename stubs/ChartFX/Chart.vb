@@ -181,7 +181,16 @@ Namespace SoftwareFX.ChartFX
                 Next
                 If max <= min Then max = min + 1
             End If
-            Dim plot As New Rectangle(bounds.X + 120, bounds.Y + 20, bounds.Width - 140, bounds.Height - If(AxisX.Visible, 160, 40))
+            ' The X axis labels, turned by LabelAngle, get the room below the plot that the longest needs.
+            Dim labelRoom As Single = 0
+            If AxisX.Visible Then
+                Dim turn As Double = AxisX.LabelAngle * Math.PI / 180
+                For Each label As String In labels
+                    Dim s As SizeF = g.MeasureString(label, Font)
+                    labelRoom = Math.Max(labelRoom, CSng(s.Width * Math.Abs(Math.Sin(turn)) + s.Height * Math.Abs(Math.Cos(turn))) + 8)
+                Next
+            End If
+            Dim plot As New Rectangle(bounds.X + 120, bounds.Y + 20, bounds.Width - 140, bounds.Height - 40 - CInt(labelRoom))
             Dim yOf As Func(Of Double, Single) = Function(v As Double) CSng(plot.Bottom - (v - min) / (max - min) * plot.Height)
             g.DrawRectangle(Pens.Gray, plot)
             If AxisY.Visible Then

@@ -76,7 +76,7 @@ Public Class GeneratorTests
         Assert.Contains("Account Transactions Deposits and Withdrawels Deposits 0.00 20.00", pdf)
         Assert.Contains("Withdrawels 0.00 -7.00", pdf)
         Assert.Contains("Paid from Account Products Chips 1 0.00 -3.00", pdf)
-        Assert.Contains("Paid from Account Fixed Time 30minutes 0.00 -4.00", pdf)
+        Assert.Contains("Paid from Account Fixed Time 30 minutes 0.00 -4.00", pdf)
         Assert.Contains("Products Drinks Cola 2 1.00 5.00", pdf)
         Assert.Contains("Offers Drinks Pizza menu 1 2.00 10.00", pdf)
         Assert.Contains("Fixed Time 30 minutes 1 0.00 4.00", pdf)
@@ -101,9 +101,11 @@ Public Class GeneratorTests
         Dim pdf As String = ReportDatabase.PdfText(r)
         Assert.Contains("15-3-2024", pdf)
         Assert.Contains("emp1 Cola 2 1.00 15.00", pdf)
-        Assert.Contains("emp1 Fixed Time (0.5 hours 1 0.00 -7.00", pdf)
+        Assert.Contains("emp1 Fixed Time (0.5 hours) 1 0.00 -7.00", pdf)
         Assert.Contains("emp2 Time (minutes) 60 4.00 20.00", pdf)
         Assert.DoesNotContain("16-3-2024", pdf)
+        ' Transactions 1 and 3 have two items each: the rows' TotalAmount sums to 36.00, the transactions to 28.00.
+        Assert.DoesNotContain("36.00", pdf)
     End Sub
 
     <Fact>
