@@ -76,6 +76,12 @@ Public Class frmMain
     ''' </summary>
     Private Destroying As Boolean = False
 
+    ''' <summary>
+    ''' Set while the Back button steps back, so that BeforeNavigate2 takes the page returned to off
+    ''' the back button's history items instead of adding the page left.
+    ''' </summary>
+    Private GoingBack As Boolean = False
+
 #End Region
 
 #Region "Enums"
@@ -463,9 +469,11 @@ Public Class frmMain
                     End Try
                 Case "mBack"
                     Try
+                        GoingBack = True
                         webBrowser.GoBack()
                     Catch
                     End Try
+                    GoingBack = False
                 Case "mClose"
                     ' Sends the close command to the control before closing the form.
                     webBrowser.ExecWB(SHDocVw.OLECMDID.OLECMDID_CLOSE, SHDocVw.OLECMDEXECOPT.OLECMDEXECOPT_DODEFAULT)
@@ -878,7 +886,12 @@ Public Class frmMain
         If Not URLIsValid(e.uRL.ToString) Then
             e.cancel = True
             MessageBox.Show("The entered URL is not valid." & Environment.NewLine & "Please try again.", "Invalid URL", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        ElseIf webBrowser.LocationURL <> "" Then
+        ElseIf GoingBack Then
+            ' The page returned to is the newest of the back button's history items.
+            With DotNetBarMenu.Bars("barStandard").Items("mBack").SubItems
+                If .Count > 0 Then .Remove(0)
+            End With
+        ElseIf webBrowser.LocationURL <> "" AndAlso e.uRL.ToString <> "" Then
             ' The page being left becomes the newest of the back button's history items.
             Dim H As New DevComponents.DotNetBar.ButtonItem("mHistoryItem", webBrowser.LocationName)
             H.Tag = webBrowser.LocationURL

@@ -452,7 +452,7 @@ Namespace Global.DevComponents.DotNetBar
             If Control Is Nothing Then
                 Shown = New ToolStripLabel
             Else
-                Shown = New ToolStripControlHost(Control)
+                Shown = New HostItem(Control)
                 ' The control keeps the size its form gave it.
                 Shown.AutoSize = False
                 Shown.Size = Control.Size
@@ -460,6 +460,19 @@ Namespace Global.DevComponents.DotNetBar
             Sync()
             Return Shown
         End Function
+
+        ''' <summary>Mono's tool strip lays an item out at its preferred size, even one that doesn't size itself: here the control's.</summary>
+        Private Class HostItem
+            Inherits ToolStripControlHost
+
+            Public Sub New(ByVal Control As Control)
+                MyBase.New(Control)
+            End Sub
+
+            Public Overrides Function GetPreferredSize(ByVal constrainingSize As Size) As Size
+                Return Control.Size
+            End Function
+        End Class
     End Class
 
     Public Class DotNetBarManager

@@ -295,6 +295,8 @@ Namespace Global.AxSHDocVw
             If e.Button = MouseButtons.Right Then Return
             Dim L As LinkLabel = CType(sender, LinkLabel)
             Dim A As mshtml.HTMLAnchorElement = CType(L.Tag, mshtml.HTMLAnchorElement)
+            ' No scripts are run: a javascript: link does nothing.
+            If A.href.ToLower.StartsWith("javascript:") Then Return
             If L.Name.ToLower = "_blank" Then
                 Dim E2 As New DWebBrowserEvents2_NewWindow3Event(Nothing, False, 0, strURL, A.href)
                 RaiseEvent NewWindow3(Me, E2)

@@ -52,7 +52,7 @@ Public Class UI
             If C.Request.Url.AbsolutePath = "/search" Then
                 strHTML = "<title>Search " & C.Request.QueryString("q") & "</title>Results"
             ElseIf C.Request.Url.AbsolutePath = "/a" Then
-                strHTML = "<html><head><title>Page A</title></head><body><p>First page</p><a href=""/b"">Go to B</a> <a href=""/b"" target=""_blank"">B in a new window</a></body></html>"
+                strHTML = "<html><head><title>Page A</title></head><body><p>First page</p><a href=""/b"">Go to B</a> <a href=""/b"" target=""_blank"">B in a new window</a> <a href=""javascript:void(0)"">Run a script</a></body></html>"
             Else
                 strHTML = "<title>Page B</title><p>Second page</p>"
             End If
@@ -175,11 +175,42 @@ Public Class BrowserTests
     End Sub
 
     <Fact>
-    Public Sub SearchBarNavigatesToItsQuery()
-        UI.Run(Sub() frm.txtGoogleSearch.Text = "red apples")
+    Public Sub BackDropDownListsThePagesBackReturnsTo()
+        Browse(frm, UI.Root & "a")
+        Browse(frm, UI.Root & "b")
+        Browse(frm, UI.Root & "c")
+        Dim Back As DevComponents.DotNetBar.BaseItem = Item(frm, "barStandard", "mBack")
+        Click(Back)
+        UI.WaitFor(Function() frm.webBrowser.LocationURL = UI.Root & "b" AndAlso Not frm.webBrowser.Busy, "back at page B")
+        Dim Entries As Func(Of String()) = Function() Back.SubItems.Cast(Of DevComponents.DotNetBar.BaseItem).Select(Function(I) I.Tag.ToString).ToArray
+        Dim Listed() As String = UI.Run(Entries)
+        Assert.Equal(UI.Root & "a", Listed(0))
+        ' Enter on an empty address bar goes nowhere and adds nothing.
+        UI.Run(Sub() frm.cmbAddress.Text = "")
+        UI.Raise(frm.cmbAddress, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal(Listed, UI.Run(Entries))
+    End Sub
+
+    <Fact>
+    Public Sub SearchBoxKeepsItsSizeAndEnterShowsTheAnswerPage()
+        ' The designer's 144 pixels, scaled by Mono like the rest of the form.
+        Assert.True(UI.Run(Function() frm.txtGoogleSearch.Width) >= 144)
+        UI.Run(Sub()
+                   frm.txtGoogleSearch.Focus()
+                   frm.txtGoogleSearch.Text = "red apples"
+               End Sub)
         UI.Raise(frm.txtGoogleSearch, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         UI.WaitFor(Function() frm.Text = "Search red apples - Ixbetix Internet Explorer", "the search page")
         Assert.EndsWith("&q=red+apples", UI.Run(Function() frm.cmbAddress.Text))
+        Assert.Equal(10, UI.Run(Function() frm.txtGoogleSearch.SelectionLength))
+    End Sub
+
+    <Fact>
+    Public Sub AJavascriptLinkDoesNothing()
+        Browse(frm, UI.Root & "a")
+        UI.Raise(PagePart(frm, "Run a script"), "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+        Assert.Equal(UI.Root & "a", UI.Run(Function() frm.webBrowser.LocationURL))
+        Assert.False(UI.Run(Function() frm.webBrowser.Busy))
     End Sub
 
     <Fact>
