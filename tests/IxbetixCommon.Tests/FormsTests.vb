@@ -96,6 +96,8 @@ Public Class FormsTests
     <Fact>
     Public Sub DownloadWritesTheServersHelpFile()
         Dim local As String = Path.Combine(fixture.DataFolder, "Help", "Help.chm")
+        Directory.CreateDirectory(Path.GetDirectoryName(local))
+        File.WriteAllBytes(local, New Byte(999) {}) 'an older, longer help file
         Assert.Equal(DialogResult.OK, ShowDownload(local))
         Dim served As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Site/Software/Releases/v4.0/Files/Documentation/Help.chm")
         Assert.Equal(File.ReadAllBytes(served), File.ReadAllBytes(local))
@@ -116,6 +118,39 @@ Public Class FormsTests
             File.Move(served & ".away", served)
         End Try
         Assert.True(message)
+        Assert.False(File.Exists(local))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadCutOffByTheServerEndsInTheErrorMessageAndLeavesNoFile()
+        Dim local As String = Path.Combine(fixture.DataFolder, "CutOff", "Help.chm")
+        Dim message As Boolean = False
+        Dim cutter As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        cutter.Start()
+        Dim serve As Tasks.Task = Tasks.Task.Run(Sub()
+                                         Using client As Net.Sockets.TcpClient = cutter.AcceptTcpClient()
+                                             Dim stream As Net.Sockets.NetworkStream = client.GetStream()
+                                             Dim reader As New StreamReader(stream)
+                                             While reader.ReadLine() <> ""
+                                             End While
+                                             Dim head() As Byte = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Transfer-Encoding: chunked" & vbCrLf & vbCrLf & "4e20" & vbCrLf)
+                                             stream.Write(head, 0, head.Length)
+                                             stream.Write(New Byte(19999) {}, 0, 20000) 'a first chunk, and the connection ends
+                                         End Using
+                                     End Sub)
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://" & cutter.LocalEndpoint.ToString(), True)
+        Try
+            WhileWatching(Sub(f)
+                              If f.Text = "Error downloading file" Then message = True : f.Close()
+                          End Sub,
+                          Sub() Assert.Equal(DialogResult.Cancel, ShowDownload(local)))
+        Finally
+            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:18041", True)
+            cutter.Stop()
+        End Try
+        serve.Wait()
+        Assert.True(message)
+        Thread.Sleep(500) 'the download thread deletes the partial file after the message
         Assert.False(File.Exists(local))
     End Sub
 

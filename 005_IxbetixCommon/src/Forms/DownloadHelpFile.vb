@@ -43,7 +43,7 @@ Public Class DownloadHelpFile
             stInput = wcRequest.OpenRead("http://www.softwarevendor.example/Software/Releases/v4.0/Files/Documentation/Help.chm")
             Dim bBuffer(8192 - 1) As Byte
             Dim iRead As Integer = 0, iTotal As Integer = 0
-            fsOutput = fiLocalFile.OpenWrite
+            fsOutput = fiLocalFile.Create
             Do
                 iRead = stInput.Read(bBuffer, 0, bBuffer.Length)
                 If iRead > 0 Then fsOutput.Write(bBuffer, 0, iRead)
@@ -56,11 +56,14 @@ Public Class DownloadHelpFile
             DownloadThread = Nothing
             Me.Invoke(New MethodInvoker(AddressOf Done))
         Catch ex As ThreadAbortException
+            If Not fsOutput Is Nothing Then fsOutput.Close()
             fiLocalFile.Refresh()
             If fiLocalFile.Exists Then fiLocalFile.Delete()
 
         Catch ex As Exception
+            DownloadThread = Nothing
             Me.Invoke(New ErrorDownloadingFileDelegate(AddressOf ErrorDownloadingFile), ex)
+            If Not fsOutput Is Nothing Then fsOutput.Close()
             fiLocalFile.Refresh()
             If fiLocalFile.Exists Then fiLocalFile.Delete()
         Finally
@@ -97,10 +100,11 @@ Public Class DownloadHelpFile
     Public Delegate Sub TranslateFormDelegate(ByRef Form As Windows.Forms.Control)
 
     Shared Function ShowDialogDownload(ByVal LocalPath As String, ByVal TranslateFormFunction As TranslateFormDelegate) As DialogResult
-        Dim frmMe As New DownloadHelpFile
-        TranslateFormFunction(frmMe)
-        frmMe.LocalPath = LocalPath
-        Return frmMe.ShowDialog()
+        Using frmMe As New DownloadHelpFile
+            TranslateFormFunction(frmMe)
+            frmMe.LocalPath = LocalPath
+            Return frmMe.ShowDialog()
+        End Using
     End Function
 
 

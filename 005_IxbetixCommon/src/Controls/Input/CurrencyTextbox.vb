@@ -70,6 +70,8 @@ Public Class CurrencyTextbox
         Set(ByVal Value As Double)
             _value = Value
             Me.Text = FormatCurrency(value)
+            _isValid = True
+            _err.Clear()
         End Set
     End Property
 
