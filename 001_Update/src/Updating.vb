@@ -49,8 +49,10 @@ Public Class Updating
 
         ' Loop through files
         For Each F In D.GetFiles("*.slt")
-            ' The loop repeats only when access is denied and ends after a successful move or any
-            ' other error, so a file that stays locked keeps the loop retrying.
+            ' The loop repeats only when access is denied, up to 200 times (about ten seconds), and
+            ' ends after a successful move or any other error; a file that stays locked then gets
+            ' the error message.
+            Dim Tries As Integer = 0
             Do While F.Exists
                 Try
                     ' Drops the four-character extension, so "Client.exe.slt" becomes
@@ -60,7 +62,8 @@ Public Class Updating
                     ' destination file already exists.
                     If System.IO.File.Exists(S) Then System.IO.File.Delete(S)
                     F.MoveTo(S)
-                Catch ex As System.UnauthorizedAccessException
+                Catch ex As System.UnauthorizedAccessException When Tries < 200
+                    Tries += 1
                     ' Waits 50 ms and pumps messages between retries, so the form keeps painting.
                     System.Threading.Thread.Sleep(50)
                     Application.DoEvents()

@@ -10,11 +10,16 @@ Public Class UpdatingTests
     Private Shared ReadOnly UpdateExe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../001_Update/src/bin/Debug/net48/Update.exe"))
     Private Shared ReadOnly ClientSource As String = GetType(UpdatingTests).Assembly.Location
 
-    ''' <summary>Runs Update.exe in the folder and tells whether the Client.exe it holds was started.</summary>
-    Private Shared Function RunUpdate(ByVal dir As String, ByVal arguments As String) As Boolean
+    ''' <summary>Runs Update.exe in the folder and tells whether the Client.exe it holds was started; with clickOK, each message box it shows is answered.</summary>
+    Private Shared Function RunUpdate(ByVal dir As String, ByVal arguments As String, Optional ByVal clickOK As Boolean = False) As Boolean
         Dim psi As New ProcessStartInfo("mono", """" & UpdateExe & """ " & arguments) With {.WorkingDirectory = dir, .UseShellExecute = False}
         Using p As Process = Process.Start(psi)
-            Assert.True(p.WaitForExit(60000), "Update.exe did not exit")
+            Dim waited As Stopwatch = Stopwatch.StartNew()
+            While Not p.WaitForExit(500) AndAlso waited.ElapsedMilliseconds < 60000
+                If clickOK Then Process.Start("sh", "-c 'for w in $(xdotool search --onlyvisible --name ""^OK$""); do xdotool mousemove --window $w 5 5 click 1; done'").WaitForExit()
+            End While
+            If Not p.HasExited Then p.Kill()
+            Assert.True(p.HasExited AndAlso waited.ElapsedMilliseconds < 60000, "Update.exe did not exit")
         End Using
         Dim marker As String = Path.Combine(dir, "client-started.txt")
         Dim sw As Stopwatch = Stopwatch.StartNew()
@@ -48,6 +53,24 @@ Public Class UpdatingTests
         Assert.True(File.Exists(Path.Combine(dir, "Users", "u.txt.slt")))
         Assert.False(File.Exists(Path.Combine(dir, "Users", "u.txt")))
         Assert.False(File.Exists(Path.Combine(dir, "Client.exe.slt")))
+        Directory.Delete(dir, True)
+    End Sub
+
+    ''' <summary>A target that can't be replaced (immutable, so even root is denied) is given up after its retries, with a message.</summary>
+    <Fact>
+    Public Sub GivesUpOnATargetThatStaysLocked()
+        Dim dir As String = NewFolder()
+        Dim target As String = Path.Combine(dir, "locked.dat")
+        File.WriteAllText(target & ".slt", "new")
+        File.WriteAllText(target, "old")
+        Process.Start("chattr", "+i """ & target & """").WaitForExit()
+        Try
+            Assert.True(RunUpdate(dir, "", True), "Client.exe was not started")
+            Assert.Equal("old", File.ReadAllText(target))
+            Assert.True(File.Exists(target & ".slt"))
+        Finally
+            Process.Start("chattr", "-i """ & target & """").WaitForExit()
+        End Try
         Directory.Delete(dir, True)
     End Sub
 
