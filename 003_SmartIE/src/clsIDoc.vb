@@ -196,7 +196,7 @@ Public Class clsIDoc
         ' Returns:
         '     The integer result code of the operation.
         <PreserveSig()> _
-        Function FilterDataObject(ByVal pDO As System.Windows.Forms.IDataObject, ByRef ppDORet As System.Windows.Forms.IDataObject) As Integer
+        Function FilterDataObject(ByVal pDO As ComTypes.IDataObject, ByRef ppDORet As ComTypes.IDataObject) As Integer
 
     End Interface
 
@@ -226,7 +226,7 @@ Public Class clsIDoc
     ''' Standard OLE drop-target interface; DragEnter, DragOver, DragLeave and Drop must keep this
     ''' slot order. Here it appears only as the parameter type of GetDropTarget, whose
     ''' implementation in clsDocHostUIHandler leaves ppDropTarget untouched. Points are passed by
-    ''' value as tagPOINT. In DragEnter and Drop, pdwEffect is ByRef so the target can write back
+    ''' value as tagPOINT. In DragEnter, DragOver and Drop, pdwEffect is ByRef so the target can write back
     ''' the effect it chooses. No method uses PreserveSig, so failures come back as exceptions.
     ''' </summary>
     <ComImport()> _
@@ -250,7 +250,7 @@ Public Class clsIDoc
         '
         '   pdwEffect:
         '     The type of copy that is currently selected.
-        Sub DragEnter(ByVal pDataObj As System.Windows.Forms.IDataObject, ByVal grfKeyState As Integer, ByVal pt As mshtml.tagPOINT, ByRef pdwEffect As Integer)
+        Sub DragEnter(ByVal pDataObj As ComTypes.IDataObject, ByVal grfKeyState As Integer, ByVal pt As mshtml.tagPOINT, ByRef pdwEffect As Integer)
 
         ' Summary:
         '     Indicates whether a drop can be accepted, and the effect of drop.
@@ -264,7 +264,7 @@ Public Class clsIDoc
         '
         '   pdwEffect:
         '     The type of copy that is currently selected.
-        Sub DragOver(ByVal grfKeyState As Integer, ByVal pt As mshtml.tagPOINT, ByVal ByRefpdwEffect As Integer)
+        Sub DragOver(ByVal grfKeyState As Integer, ByVal pt As mshtml.tagPOINT, ByRef pdwEffect As Integer)
 
         ' Summary:
         '     Indicates the cursor has left the drop target's area.
@@ -285,7 +285,7 @@ Public Class clsIDoc
         '
         '   pdwEffect:
         '     The type of copy that is currently selected.
-        Sub Drop(ByVal pDataObj As System.Windows.Forms.IDataObject, ByVal grfKeyState As Integer, ByVal pt As mshtml.tagPOINT, ByRef pdwEffect As Integer)
+        Sub Drop(ByVal pDataObj As ComTypes.IDataObject, ByVal grfKeyState As Integer, ByVal pt As mshtml.tagPOINT, ByRef pdwEffect As Integer)
 
     End Interface
 
@@ -334,7 +334,7 @@ Public Class clsIDoc
         '
         '   pvaOut:
         '     The OUT arguments.
-        Sub Exec(ByRef pguidCmdGroup As Guid, ByVal nCmdId As Long, ByVal nCmdExecOpt As Long, ByRef pvaIn As Object, ByRef pvaOut As Object)
+        Sub Exec(ByRef pguidCmdGroup As Guid, ByVal nCmdId As UInteger, ByVal nCmdExecOpt As UInteger, ByRef pvaIn As Object, ByRef pvaOut As Object)
 
     End Interface
 
@@ -358,7 +358,7 @@ Public Class clsIDoc
         ' Parameters:
         '   phwnd:
         '     The window parameter.
-        Sub GetWindow(ByVal phwnd As IntPtr)
+        Sub GetWindow(ByRef phwnd As IntPtr)
 
         ' Summary:
         '     Enters or leaves the mode for context-sensitive help.
@@ -423,7 +423,7 @@ Public Class clsIDoc
         ' Parameters:
         '   phwnd:
         '     The window parameters.
-        Sub GetWindow(ByVal phwnd As IntPtr)
+        Sub GetWindow(ByRef phwnd As IntPtr)
 
         ' Summary:
         '     Enters or leaves the mode for context-sensitive help.
@@ -455,7 +455,7 @@ Public Class clsIDoc
         ' Parameters:
         '   phwnd:
         '     The window parameters.
-        Sub GetWindow(ByVal phwnd As IntPtr)
+        Sub GetWindow(ByRef phwnd As IntPtr)
 
         ' Summary:
         '     Enters or leaves the mode for context-sensitive help.
@@ -539,7 +539,7 @@ Public Class clsIDoc
         ' Parameters:
         '   phwnd:
         '     The window parameter.
-        Sub GetWindow(ByVal phwnd As IntPtr)
+        Sub GetWindow(ByRef phwnd As IntPtr)
 
         ' Summary:
         '     Enters or leaves the mode for context-sensitive help.

@@ -38,7 +38,7 @@ Partial Public Class clsDocHostUIHandler
     Public Sub EnableModeless(ByVal fEnable As Boolean) Implements clsIDoc.IDocHostUIHandler.EnableModeless
     End Sub
 
-    Public Function FilterDataObject(ByVal pDO As System.Windows.Forms.IDataObject, ByRef ppDORet As System.Windows.Forms.IDataObject) As Integer Implements clsIDoc.IDocHostUIHandler.FilterDataObject
+    Public Function FilterDataObject(ByVal pDO As System.Runtime.InteropServices.ComTypes.IDataObject, ByRef ppDORet As System.Runtime.InteropServices.ComTypes.IDataObject) As Integer Implements clsIDoc.IDocHostUIHandler.FilterDataObject
     End Function
 
     Public Sub GetDropTarget(ByVal pDropTarget As clsIDoc.IDropTarget, ByRef ppDropTarget As clsIDoc.IDropTarget) Implements clsIDoc.IDocHostUIHandler.GetDropTarget

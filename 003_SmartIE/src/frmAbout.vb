@@ -39,9 +39,8 @@ Public Class frmAbout
             "result in severe civil and criminal penalties, and will be " & _
             "prosecuted to the maximum extent possible under the law."
 
-        ' Environment.Version reports the version of the running common language runtime, not this
-        ' assembly's version; the product ID is a fixed string.
-        lblInfo.Text = "Version: " & Environment.Version.ToString & Environment.NewLine & _
+        ' The version is this program's; the product ID is a fixed string.
+        lblInfo.Text = "Version: " & My.Application.Info.Version.ToString & Environment.NewLine & _
                     "Product ID: " & "6E6F7ACB-4613-4171-A946-5CA4DD0BCF7F"
     End Sub
 

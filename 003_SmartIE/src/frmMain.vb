@@ -303,9 +303,9 @@ Public Class frmMain
 
         Select Case e.KeyCode
             Case 13
-                ' Only spaces are turned into plus signs. "red apples" is sent as the query
-                ' red+apples, and other characters go in as typed.
-                BrowseTo("http://www.google.com/search?sourceid=navclient&ie=UTF-8&oe=UTF-8&q=" & txtGoogleSearch.Text.Replace(" ", "+"))
+                ' The query is URL-encoded with spaces as plus signs: "red apples" is sent as
+                ' red+apples, and "a&b" as a%26b.
+                BrowseTo("http://www.google.com/search?sourceid=navclient&ie=UTF-8&oe=UTF-8&q=" & Uri.EscapeDataString(txtGoogleSearch.Text).Replace("%20", "+"))
                 ' Selects the whole search text so the next query typed replaces it.
                 txtGoogleSearch.Select(0, txtGoogleSearch.Text.ToString.Length)
         End Select
@@ -676,8 +676,10 @@ Public Class frmMain
         ' A progressMax of 0 means loading has ended: the bar is hidden and the panel shrinks to
         ' 26. Otherwise the bar is laid over the pnlProgress panel. The panel is widened to the
         ' bar's width plus 5 (95 + 5 = 100) and the bar is placed one pixel right of pnlStatus.
-        prgrsPageload.Value = e.progress
+        ' The new maximum comes first, and the value is kept within 0 and it: the engine's progress
+        ' is -1 once the page is loaded.
         prgrsPageload.Maximum = e.progressMax
+        prgrsPageload.Value = Math.Max(0, Math.Min(e.progress, e.progressMax))
         If e.progressMax = 0 Then
             prgrsPageload.Visible = False
             pnlProgress.Width = 26
@@ -797,6 +799,7 @@ Public Class frmMain
     ''' Called with the MSHTML menu kind and the element under the cursor. The element is stored for
     ''' the menu commands. Default (0) uses mContext0. Image (1) and link (5) use mContext5. Control
     ''' (2) and text selection (4) share mContext2, with print enabled only for a selection.
+    ''' Any other kind, such as a scroll bar, uses mContext0 too.
     ''' </summary>
     Friend Sub ShowContextMenu(ByVal dwID As Integer, ByRef P As Point, ByVal pcmdtReserved As Object, ByVal pdispReserved As Object)
 
@@ -821,7 +824,9 @@ Public Class frmMain
                 UpdateContextMenus(DotNetBarMenu.ContextMenus("mContext5"))
                 CType(DotNetBarMenu.ContextMenus("mContext5"), DevComponents.DotNetBar.ButtonItem).Popup(P)
             Case Else
-                MsgBox(dwID)
+                ' Other kinds, such as a scroll bar, get the page's menu.
+                UpdateContextMenus(DotNetBarMenu.ContextMenus("mContext0"))
+                CType(DotNetBarMenu.ContextMenus("mContext0"), DevComponents.DotNetBar.ButtonItem).Popup(P)
         End Select
 
     End Sub
@@ -875,7 +880,7 @@ Public Class frmMain
 #Region "Context Menu Handling"
 
     Private Sub webBrowser_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
-        CType(DotNetBarMenu.Bars("barMainMenu").Items("mEdit"), DevComponents.DotNetBar.ButtonItem).Popup(New Point(e.X, e.Y))
+        If e.Button = MouseButtons.Right Then CType(DotNetBarMenu.Bars("barMainMenu").Items("mEdit"), DevComponents.DotNetBar.ButtonItem).Popup(New Point(e.X, e.Y))
     End Sub
 
     Private Sub webBrowser_BeforeNavigate2(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_BeforeNavigate2Event) Handles webBrowser.BeforeNavigate2

@@ -312,4 +312,25 @@ Public Class BrowserTests
         Assert.False(UI.Run(Function() Menu.Expanded))
     End Sub
 
+    <Fact>
+    Public Sub AMenuKindWithNoMenuOfItsOwnGetsThePageMenu()
+        Browse(frm, UI.Root & "a")
+        ' 12 is the engine's kind for a right-click on the vertical scroll bar.
+        UI.Run(Function() New SmartIE.clsDocHostUIHandler(frm).ShowContextMenu(12, New mshtml.tagPOINT With {.x = 50, .y = 50}, Nothing, Nothing))
+        Dim Menu As DevComponents.DotNetBar.BaseItem = UI.Run(Function() frm.DotNetBarMenu.ContextMenus("mContext0"))
+        UI.WaitFor(Function() Menu.Expanded, "the page's context menu")
+        UI.Run(Sub() Menu.Expanded = False)
+    End Sub
+
+    ''' <summary>The engine's progress can pass the maximum it gave before, and is -1 once the page is loaded.</summary>
+    <Fact>
+    Public Sub ProgressBeyondTheBarsRangeIsShownWithinIt()
+        Dim Handler As MethodInfo = GetType(SmartIE.frmMain).GetMethod("webBrowser_ProgressChange", BindingFlags.NonPublic Or BindingFlags.Instance)
+        UI.Run(Sub() Handler.Invoke(frm, New Object() {frm.webBrowser, New AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent(0, 100)}))
+        UI.Run(Sub() Handler.Invoke(frm, New Object() {frm.webBrowser, New AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent(150, 200)}))
+        Assert.Equal(150, UI.Run(Function() frm.prgrsPageload.Value))
+        UI.Run(Sub() Handler.Invoke(frm, New Object() {frm.webBrowser, New AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent(-1, 200)}))
+        Assert.Equal(0, UI.Run(Function() frm.prgrsPageload.Value))
+    End Sub
+
 End Class
