@@ -49,8 +49,8 @@ Public Class ApplicationsReport
         If StartDate.Date = EndDate.Date Then
             'Set the labels
             Report.SetParameterValue("lblDate", StartDate.ToLongDateString)
-            Report.SetParameterValue("lblStartTime", StartDate.ToLongDateString)
-            Report.SetParameterValue("lblEndTime", EndDate.ToLongDateString)
+            Report.SetParameterValue("lblStartTime", StartDate.ToShortTimeString)
+            Report.SetParameterValue("lblEndTime", EndDate.ToShortTimeString)
         ElseIf StartDate.AddDays(1) <= EndDate Then
             ''Set parameter fields
             Report.SetParameterValue("lblDate", StartDate.ToLongDateString)

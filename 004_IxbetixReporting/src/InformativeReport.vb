@@ -159,6 +159,7 @@ Public Class InformativeReport
         ' The image must be written into the stream before ToArray reads it; reversing the two
         ' steps would store an empty byte array.
         ImgMostPopularGamesChart.Save(MostPopularGamesChartStream, Drawing.Imaging.ImageFormat.Jpeg)
+        ImgMostPopularGamesChart.Dispose()
 
         Dim tblImgGame As New DataSets.tblImgGameDataTable
         Dim NewRow As DataRow = tblImgGame.NewRow
@@ -190,6 +191,7 @@ Public Class InformativeReport
         ' The daily utilization chart, assigned ByRef by DrawDailyUsabilityChart, is stored as
         ' JPEG bytes in tblImageUsability.
         ImgUsabilityChart.Save(UsabilityChartStream, Drawing.Imaging.ImageFormat.Jpeg)
+        ImgUsabilityChart.Dispose()
         Dim tblImg As New DataSets.tblImageUsabilityDataTable
         NewRow = tblImg.NewRow
         NewRow("Image") = UsabilityChartStream.ToArray
@@ -203,6 +205,7 @@ Public Class InformativeReport
         ' The weekly chart covers every session before EndDate, so its figures are not limited to
         ' the reporting period.
         ImgUsabilityChartWeekly.Save(UsabilityChartWeeklyStream, Drawing.Imaging.ImageFormat.Jpeg)
+        ImgUsabilityChartWeekly.Dispose()
 
         Dim tblWeekImg As New DataSets.tblWeeklyHoursImageDataTable
         NewRow = tblWeekImg.NewRow
@@ -415,8 +418,8 @@ Public Class InformativeReport
         CType(custReport.Subreports.Item("CRUtilization.rpt").ReportDefinition.Sections(3).ReportObjects("txtTotalCustomersWithOpenUserAccount"), TextObject).Text = KeyFiguresNumOfCustomersWithOpenAccount.ToString
         CType(custReport.Subreports.Item("CRFinancial.rpt").ReportDefinition.Sections(1).ReportObjects("txtTotalIncome"), TextObject).Text = FormatCurrency(KeyFiguresIncome)
         ' Average income divides period income by all non-guest accounts, not by the visitors in
-        ' the period: 5000 over 200 accounts gives 25.
-        CType(custReport.Subreports.Item("CRFinancial.rpt").ReportDefinition.Sections(1).ReportObjects("txtAvgIncome"), TextObject).Text = FormatCurrency(KeyFiguresIncome / KeyFiguresNumOfCustomers)
+        ' the period: 5000 over 200 accounts gives 25, and no accounts give 0.
+        CType(custReport.Subreports.Item("CRFinancial.rpt").ReportDefinition.Sections(1).ReportObjects("txtAvgIncome"), TextObject).Text = FormatCurrency(If(KeyFiguresNumOfCustomers = 0, 0, KeyFiguresIncome / KeyFiguresNumOfCustomers))
         CType(custReport.Subreports.Item("CRFCustomersSpendingMostMoney.rpt").ReportDefinition.Sections(1).ReportObjects("txtNumCustomers"), TextObject).Text = "{Most profitable customers}"
         CType(custReport.Subreports.Item("CRFMostProfitableProducts.rpt").ReportDefinition.Sections(1).ReportObjects("txtNumProducts"), TextObject).Text = "{Most profitable products}"
         CType(custReport.Subreports.Item("CRFMostProfitableOffers.rpt").ReportDefinition.Sections(1).ReportObjects("txtNumOffers"), TextObject).Text = "{Most profitable offers}"
@@ -495,6 +498,7 @@ Public Class InformativeReport
                 ' 450 size.
                 ChartImage = New Drawing.Bitmap(.Width, .Height)
                 .DrawToBitmap(ChartImage, New Drawing.Rectangle(0, 0, .Width, .Height))
+                .Dispose()
 
             End With
 
@@ -817,6 +821,7 @@ Public Class InformativeReport
 
             ChartImage = New Drawing.Bitmap(.Width, .Height)
             .DrawToBitmap(ChartImage, New Drawing.Rectangle(0, 0, .Width, .Height))
+            .Dispose()
         End With
 
     End Sub
@@ -870,6 +875,7 @@ Public Class InformativeReport
 
             ChartImage = New Drawing.Bitmap(.Width, .Height)
             .DrawToBitmap(ChartImage, New Drawing.Rectangle(0, 0, .Width, .Height))
+            .Dispose()
         End With
 
 
@@ -926,11 +932,11 @@ Public Class InformativeReport
         Dim MostProfitableProducts As DataTable
 
         ' Profit is summed per sale row as TotalPrice minus CostPrice times Number: a row with
-        ' price 30 and 5 units at cost 4 gives 10. Cost sums CostPrice once per sale row.
+        ' price 30 and 5 units at cost 4 gives 10. Cost sums CostPrice times Number, 20 there.
         MostProfitableProducts = OpenDataTable("SELECT TOP " & NumProducts & " Products.Name AS Name, " & _
                                     "Sum(FinancialProducts.Number) AS QTY, " & _
                                     "Sum(FinancialProducts.TotalPrice) AS Income, " & _
-                                    "Sum(Products.CostPrice) AS Cost, " & _
+                                    "Sum([costprice]*[number]) AS Cost, " & _
                                     "Sum([TotalPrice]-[costprice]*[number]) AS Profit " & _
                                     "FROM Products INNER JOIN FinancialProducts " & _
                                     "ON Products.ID = FinancialProducts.ProductID " & _

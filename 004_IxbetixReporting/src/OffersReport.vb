@@ -44,8 +44,8 @@ Public Class OffersReport
         ' Nothing. An end earlier than the start on another day also lands in the last branch.
         If StartDate.Date = EndDate.Date Then
             R.SetParameterValue("lblDate", StartDate.ToLongDateString)
-            R.SetParameterValue("lblStartTime", StartDate.ToLongDateString)
-            R.SetParameterValue("lblEndTime", EndDate.ToLongDateString)
+            R.SetParameterValue("lblStartTime", StartDate.ToShortTimeString)
+            R.SetParameterValue("lblEndTime", EndDate.ToShortTimeString)
         ElseIf StartDate.AddDays(1) <= EndDate Then
             R.SetParameterValue("lblDate", StartDate.ToLongDateString)
             R.SetParameterValue("lblStartTime", StartDate.ToLongDateString)

@@ -42,8 +42,8 @@ Public Class ProductsReport
         ' on another day, clears it. For example, Monday 08:00 to Wednesday 08:00 fills lblDate.
         If StartDate.Date = EndDate.Date Then
             R.SetParameterValue("lblDate", StartDate.ToLongDateString)
-            R.SetParameterValue("lblStartTime", StartDate.ToLongDateString)
-            R.SetParameterValue("lblEndTime", EndDate.ToLongDateString)
+            R.SetParameterValue("lblStartTime", StartDate.ToShortTimeString)
+            R.SetParameterValue("lblEndTime", EndDate.ToShortTimeString)
         ElseIf StartDate.AddDays(1) <= EndDate Then
             R.SetParameterValue("lblDate", StartDate.ToLongDateString)
             R.SetParameterValue("lblStartTime", StartDate.ToLongDateString)

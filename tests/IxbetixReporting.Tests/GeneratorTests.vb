@@ -39,7 +39,7 @@ Public Class GeneratorTests
         Assert.Contains("Quake 2 Word 1", pdf)
         Assert.Contains("emp1 8 0 1 0", pdf)
         Assert.Contains("Kids " & FormatCurrency(20), pdf)
-        Assert.Contains("Cola 2 " & FormatCurrency(5) & " " & FormatCurrency(1) & " " & FormatCurrency(3), pdf)
+        Assert.Contains("Cola 2 " & FormatCurrency(5) & " " & FormatCurrency(2) & " " & FormatCurrency(3), pdf)
         Assert.Contains("Quake licences 2", pdf)
         Assert.Contains("PC7 Mouse broken", pdf)
         Assert.Contains("Cola 3 5", pdf)
