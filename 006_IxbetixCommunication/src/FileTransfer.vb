@@ -104,8 +104,10 @@ Public Class FileTransfer
             BinaryReader.Close()
             FS.Close()
         Catch ex As Exception
+            FS.Close()
             Console.Beep()
             Functions.WriteToEventLog("Error in BeginFileSend (Part 1). Error: " & ex.ToString, "Ixbetix Client", EventLogEntryType.Information, "Application")
+            Exit Sub 'The file was not sent whole: keep it
         End Try
 
         Try

@@ -19,6 +19,8 @@ Public Class Functions
 
         Catch Ex As Exception
             Return False
+        Finally
+            objEventLog.Dispose()
         End Try
     End Function
 

@@ -23,7 +23,12 @@ Public Class UDPIPRetriever
 
         client.BeginReceive(AddressOf UDPCaster_EndReceive, stateObject)
         Dim sendBuffer As Byte() = System.Text.Encoding.Default.GetBytes("IxbetixServerIP")
-        client.Send(sendBuffer, sendBuffer.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse(My.Settings.BroadcastAddress), 7832)) 'Broadcast this message to the server
+        Try
+            client.Send(sendBuffer, sendBuffer.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse(My.Settings.BroadcastAddress), 7832)) 'Broadcast this message to the server
+        Catch
+            client.Close() 'Free port 7833 for the next lookup
+            Throw
+        End Try
 
         System.Threading.Thread.Sleep(2000)
 

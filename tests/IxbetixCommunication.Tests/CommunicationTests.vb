@@ -72,14 +72,17 @@ Public Class CommunicationTests
     End Sub
 
     <Fact>
-    Public Sub SendFileFailsWhenTheServerClosesBeforeTheEnd()
+    Public Sub SendFileFailsWhenTheServerClosesBeforeTheEndAndKeepsTheFile()
         'The stand-in cannot make the directory (a file has its name) and closes the connection
         File.WriteAllText(Path.Combine(Server.Root, "blocked"), "")
         Dim Transfer As New FileTransfer
+        Dim Source As FileInfo = ClientFile("blocked.bin", 20000000) 'more than the socket buffers take before the close
 
-        Transfer.SendFile(ClientFile("blocked.bin", 100000), FileTransfer.RelativePaths.None, "blocked", "blocked.bin", False) 'False when the close comes first
+        Transfer.SendFile(Source, FileTransfer.RelativePaths.None, "blocked", "blocked.bin", True) 'False when the close comes first
 
         Assert.Equal(FileTransfer.States.Failed_Disconnected, Finished(Transfer))
+        Threading.Thread.Sleep(1000) 'the sending thread meets the closed connection
+        Assert.True(File.Exists(Source.FullName), "the file that was not sent was deleted")
     End Sub
 
     <Fact>
