@@ -93,9 +93,11 @@ Public Class GrFingerprintScanner
                 ' Cloning into a 32bpp premultiplied ARGB bitmap gives an independent image
                 ' with a pixel format that Graphics.FromImage can draw on.
                 ImageBmp = image.Clone(New Rectangle(0, 0, image.Width, image.Height), System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
+                image.Dispose()
                 Dim graph As Graphics = Graphics.FromImage(ImageBmp)
                 ' Paints a white band over the top 30 pixel rows of the copy.
                 graph.FillRectangle(Brushes.White, New Rectangle(0, 0, ImageBmp.Width, 30))
+                graph.Dispose()
             End If
             ' Extraction writes into a fixed 10000-byte buffer, and templateSize starts as
             ' that capacity.
