@@ -103,28 +103,32 @@ Public Class FormsTests
         Assert.Equal(File.ReadAllBytes(served), File.ReadAllBytes(local))
     End Sub
 
+    ' Runs the download that is to fail: tells whether it ended in the error message, which is closed.
+    Private Shared Function DownloadEndsInTheErrorMessage(ByVal local As String) As Boolean
+        Dim message As Boolean = False
+        WhileWatching(Sub(f)
+                          If f.Text = "Error downloading file" Then message = True : f.Close()
+                      End Sub,
+                      Sub() Assert.Equal(DialogResult.Cancel, ShowDownload(local)))
+        Return message
+    End Function
+
     <Fact>
     Public Sub DownloadOfAFileMissingOnTheServerEndsInTheErrorMessage()
         Dim served As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Site/Software/Releases/v4.0/Files/Documentation/Help.chm")
         Dim local As String = Path.Combine(fixture.DataFolder, "Missing", "Help.chm")
-        Dim message As Boolean = False
         File.Move(served, served & ".away")
         Try
-            WhileWatching(Sub(f)
-                              If f.Text = "Error downloading file" Then message = True : f.Close()
-                          End Sub,
-                          Sub() Assert.Equal(DialogResult.Cancel, ShowDownload(local)))
+            Assert.True(DownloadEndsInTheErrorMessage(local))
         Finally
             File.Move(served & ".away", served)
         End Try
-        Assert.True(message)
         Assert.False(File.Exists(local))
     End Sub
 
     <Fact>
     Public Sub DownloadCutOffByTheServerEndsInTheErrorMessageAndLeavesNoFile()
         Dim local As String = Path.Combine(fixture.DataFolder, "CutOff", "Help.chm")
-        Dim message As Boolean = False
         Dim cutter As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         cutter.Start()
         Dim serve As Tasks.Task = Tasks.Task.Run(Sub()
@@ -140,16 +144,12 @@ Public Class FormsTests
                                      End Sub)
         Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://" & cutter.LocalEndpoint.ToString(), True)
         Try
-            WhileWatching(Sub(f)
-                              If f.Text = "Error downloading file" Then message = True : f.Close()
-                          End Sub,
-                          Sub() Assert.Equal(DialogResult.Cancel, ShowDownload(local)))
+            Assert.True(DownloadEndsInTheErrorMessage(local))
         Finally
             Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:18041", True)
             cutter.Stop()
         End Try
         serve.Wait()
-        Assert.True(message)
         Thread.Sleep(500) 'the download thread deletes the partial file after the message
         Assert.False(File.Exists(local))
     End Sub
