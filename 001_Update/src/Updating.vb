@@ -39,7 +39,7 @@ Public Class Updating
     Private Sub UpdateDirectory(ByVal D As System.IO.DirectoryInfo)
         Dim SubDir As System.IO.DirectoryInfo
         Dim F As System.IO.FileInfo
-        Dim S As String
+        Dim Target As String
 
         If D.Name.ToLower = "users" Then Exit Sub
         ' Loop through directories
@@ -57,11 +57,11 @@ Public Class Updating
                 Try
                     ' Drops the four-character extension, so "Client.exe.slt" becomes
                     ' "Client.exe".
-                    S = F.FullName.Substring(0, F.FullName.Length - 4)
+                    Target = F.FullName.Substring(0, F.FullName.Length - 4)
                     ' The existing target is deleted first because MoveTo throws if the
                     ' destination file already exists.
-                    If System.IO.File.Exists(S) Then System.IO.File.Delete(S)
-                    F.MoveTo(S)
+                    If System.IO.File.Exists(Target) Then System.IO.File.Delete(Target)
+                    F.MoveTo(Target)
                 Catch ex As System.UnauthorizedAccessException When Tries < 200
                     Tries += 1
                     ' Waits 50 ms and pumps messages between retries, so the form keeps painting.
