@@ -91,13 +91,13 @@ Public Class FileTransfer
             Dim BinaryReader As BinaryReader
             BinaryReader = New BinaryReader(FS)
             Dim BufferPosition As Integer = 0
-            For Index As Long = 0 To (FS.Length \ 32768)
-                If (Index + 1) * 32768 <= FS.Length Then
+            For Index As Long = 0 To (FS.Length \ Me.BufferSize)
+                If (Index + 1) * Me.BufferSize <= FS.Length Then
                     'Not the last package - filling the buffer and send it
                     Me._Socket.Send(BinaryReader.ReadBytes(Me.BufferSize))
                 Else
                     'Last package - filling the buffer with the last remaining bytes and send
-                    Dim bytes As Byte() = BinaryReader.ReadBytes(CInt(FS.Length - (Index * 32768)))
+                    Dim bytes As Byte() = BinaryReader.ReadBytes(CInt(FS.Length - (Index * Me.BufferSize)))
                     Me._Socket.Send(bytes)
                 End If
             Next
