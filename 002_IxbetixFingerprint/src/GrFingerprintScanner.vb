@@ -85,10 +85,10 @@ Public Class GrFingerprintScanner
                 ' GetDC(0) returns the screen's device context, which CapRawImageToHandle
                 ' needs in order to render the raw image into a picture object.
                 Dim hdc As Integer = GetDC(0)
-                Dim myObj As stdole.IPictureDisp = Nothing
-                _FingerprintScanner.CapRawImageToHandle(rawImage, width, height, hdc, myObj)
+                Dim picture As stdole.IPictureDisp = Nothing
+                _FingerprintScanner.CapRawImageToHandle(rawImage, width, height, hdc, picture)
                 ReleaseDC(0, hdc)
-                Dim hImage As System.IntPtr = New System.IntPtr(myObj.Handle)
+                Dim hImage As System.IntPtr = New System.IntPtr(picture.Handle)
                 Dim image As System.Drawing.Bitmap = System.Drawing.Image.FromHbitmap(hImage)
                 ' Cloning into a 32bpp premultiplied ARGB bitmap gives an independent image
                 ' with a pixel format that Graphics.FromImage can draw on.
