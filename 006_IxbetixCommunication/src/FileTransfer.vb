@@ -90,7 +90,6 @@ Public Class FileTransfer
             'Move a BinaryReader arount the FileStream to read and send the file
             Dim BinaryReader As BinaryReader
             BinaryReader = New BinaryReader(FS)
-            Dim BufferPosition As Integer = 0
             For Index As Long = 0 To (FS.Length \ Me.BufferSize)
                 If (Index + 1) * Me.BufferSize <= FS.Length Then
                     'Not the last package - filling the buffer and send it
@@ -135,7 +134,6 @@ Public Class FileTransfer
             Return False
         End Try
 
-        Dim c As String = RandomCode(10)
         System.Threading.Thread.Sleep(1000)
         Console.Write("Connected: " & IsConnected)
         Console.Write("State: " & State)
