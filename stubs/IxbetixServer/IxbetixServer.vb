@@ -1,5 +1,5 @@
 ' Stands in for the Ixbetix server, the café's server program (it commands the client machines and is not rebuilt here).
-' It does only what 006_IxbetixCommunication talks to, on one address (127.0.0.1 unless given):
+' It does only what IxbetixCommunication talks to, on one address (127.0.0.1 unless given):
 ' - the file-transfer module over Connection's wire format (TCP, on the port given): files are stored and served
 '   under the root folder, in the folder of their FileTransfer.RelativePaths base, their directory and file name;
 ' - the address answer: a datagram "IxbetixServerIP" on UDP port 7832 gets "IxbetixServerIP=<address>" sent back to the asker's port 7833.

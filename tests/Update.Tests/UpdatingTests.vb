@@ -7,7 +7,7 @@ Public Module ClientProgram
 End Module
 
 Public Class UpdatingTests
-    Private Shared ReadOnly UpdateExe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../001_Update/src/bin/Debug/net48/Update.exe"))
+    Private Shared ReadOnly UpdateExe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../Update/src/bin/Debug/net48/Update.exe"))
     Private Shared ReadOnly ClientSource As String = GetType(UpdatingTests).Assembly.Location
 
     ''' <summary>Runs Update.exe in the folder and tells whether the Client.exe it holds was started; with clickOK, each message box it shows is answered.</summary>
