@@ -608,7 +608,7 @@ Public Class clsIDoc
         '
         '   hwndActiveObject:
         '     The In-Place Object's window handle.
-        Sub SetMenu(ByVal hmenuShared As IntPtr, ByVal holemenu As IntPtr, ByVal ByValhwndActiveObject As IntPtr)
+        Sub SetMenu(ByVal hmenuShared As IntPtr, ByVal holemenu As IntPtr, ByVal hwndActiveObject As IntPtr)
 
         ' Summary:
         '     Used to request removal of the shared menu.

@@ -201,7 +201,7 @@ Public Class frmMain
         End If
 
         MakeDisabledImages()
-        DisaableAutoCollapseOnContextMenus()
+        DisableAutoCollapseOnContextMenus()
         pnlLogo.BringToFront()
 
         If WindowType = WindowTypes.Main Then
@@ -403,7 +403,7 @@ Public Class frmMain
     ''' objActiveBrowserObject, so commands such as mOpen can still read the element under the
     ''' cursor.
     ''' </summary>
-    Private Sub DisaableAutoCollapseOnContextMenus()
+    Private Sub DisableAutoCollapseOnContextMenus()
 
         For Each I As DevComponents.DotNetBar.BaseItem In DotNetBarMenu.ContextMenus
             I.AutoCollapseOnClick = False
@@ -539,11 +539,11 @@ Public Class frmMain
             If B.Name.StartsWith("mHistoryItem") Then
                 ' History entries are sub-items of the mBack button.
                 Dim P As DevComponents.DotNetBar.BaseItem = DotNetBarMenu.Bars("barStandard").Items("mBack")
-                Dim indexOf_mHistoryItem As Integer = P.SubItems.IndexOf(B)
+                Dim intHistoryIndex As Integer = P.SubItems.IndexOf(B)
                 ' Removes the clicked entry and every entry above it, going from high index to low
                 ' so the lower indices stay valid. A click on index 2 removes 2, 1 and 0, and the
                 ' browser then goes to the clicked entry's Tag.
-                For I As Integer = indexOf_mHistoryItem To 0 Step -1
+                For I As Integer = intHistoryIndex To 0 Step -1
                     P.SubItems.Remove(I)
                 Next
                 P = Nothing
@@ -879,7 +879,7 @@ Public Class frmMain
 
 #Region "Context Menu Handling"
 
-    Private Sub webBrowser_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub frmMain_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         If e.Button = MouseButtons.Right Then CType(DotNetBarMenu.Bars("barMainMenu").Items("mEdit"), DevComponents.DotNetBar.ButtonItem).Popup(New Point(e.X, e.Y))
     End Sub
 
