@@ -270,7 +270,7 @@ Public Class frmMain
     Private Sub DotNetBarMenu_ContainerLoadControl(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DotNetBarMenu.ContainerLoadControl
 
         With CType(sender, DevComponents.DotNetBar.ControlContainerItem)
-            Select Case CType(sender, DevComponents.DotNetBar.ControlContainerItem).Name
+            Select Case .Name
                 Case "conAddressBar"
                     .Control = cmbAddress
                 Case "conGoogleSearch"
@@ -307,7 +307,7 @@ Public Class frmMain
                 ' red+apples, and "a&b" as a%26b.
                 BrowseTo("http://www.google.com/search?sourceid=navclient&ie=UTF-8&oe=UTF-8&q=" & Uri.EscapeDataString(txtGoogleSearch.Text).Replace("%20", "+"))
                 ' Selects the whole search text so the next query typed replaces it.
-                txtGoogleSearch.Select(0, txtGoogleSearch.Text.ToString.Length)
+                txtGoogleSearch.Select(0, txtGoogleSearch.Text.Length)
         End Select
 
     End Sub
@@ -660,14 +660,14 @@ Public Class frmMain
 
     Private Sub cmbAddress_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAddress.Enter
         ' Selects the whole address when the box gets focus, so typing replaces it.
-        cmbAddress.Select(0, cmbAddress.Text.ToString.Length)
+        cmbAddress.Select(0, cmbAddress.Text.Length)
     End Sub
 
     Private Sub webBrowser_OnMenuBar(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_OnMenuBarEvent) Handles webBrowser.OnMenuBar
         ' The address bar and the search bar are shown only if the page's window features allow a
         ' menu bar and the user has their View menu items checked.
         DotNetBarMenu.Bars("barAddress").Visible = e.menuBar And CType(DotNetBarMenu.Bars("barMainMenu").Items("mView").SubItems("mToolbars").SubItems("mToolbarAddress"), DevComponents.DotNetBar.ButtonItem).Checked
-        DotNetBarMenu.Bars("barMainMenu").Visible = CBool(e.menuBar)
+        DotNetBarMenu.Bars("barMainMenu").Visible = e.menuBar
         DotNetBarMenu.Bars("barGoogle").Visible = e.menuBar And CType(DotNetBarMenu.Bars("barMainMenu").Items("mView").SubItems("mToolbars").SubItems("mToolbarGoogle"), DevComponents.DotNetBar.ButtonItem).Checked
     End Sub
 
@@ -772,9 +772,9 @@ Public Class frmMain
             ' is also what UpdateContextMenus copies into the context menus. The value -1 is a
             ' general command update and is ignored.
             Case 2 'GoBack
-                CType(DotNetBarMenu.Bars("barStandard").Items("mBack"), DevComponents.DotNetBar.ButtonItem).Enabled = e.enable
+                DotNetBarMenu.Bars("barStandard").Items("mBack").Enabled = e.enable
             Case 1 'GoForward
-                CType(DotNetBarMenu.Bars("barStandard").Items("mForward"), DevComponents.DotNetBar.ButtonItem).Enabled = e.enable
+                DotNetBarMenu.Bars("barStandard").Items("mForward").Enabled = e.enable
             Case -1
             Case Else
                 MessageBox.Show(e.command & " == " & e.enable.ToString)
@@ -848,8 +848,8 @@ Public Class frmMain
         Dim bolProperties As Boolean = Convert.ToBoolean(webBrowser.QueryStatusWB(SHDocVw.OLECMDID.OLECMDID_PROPERTIES) And SHDocVw.OLECMDF.OLECMDF_ENABLED)
         Dim bolLinkAtCursor As Boolean = Not GetActiveBrowserObjectAnchorLink() Is Nothing
 
-        Dim bolBack As Boolean = CType(DotNetBarMenu.Bars("barStandard").Items("mBack"), DevComponents.DotNetBar.ButtonItem).Enabled
-        Dim bolForward As Boolean = CType(DotNetBarMenu.Bars("barStandard").Items("mForward"), DevComponents.DotNetBar.ButtonItem).Enabled
+        Dim bolBack As Boolean = DotNetBarMenu.Bars("barStandard").Items("mBack").Enabled
+        Dim bolForward As Boolean = DotNetBarMenu.Bars("barStandard").Items("mForward").Enabled
 
         If B.SubItems.Contains("mOpen") Then B.SubItems("mOpen").Enabled = bolLinkAtCursor
         If B.SubItems.Contains("mOpenInNewWindow") Then B.SubItems("mOpenInNewWindow").Enabled = bolLinkAtCursor
@@ -937,7 +937,7 @@ Public Class frmMain
                 Select Case .Name
                     Case "mFavoritesButton"
                         .SubItems.Clear()
-                        For Each II As DevComponents.DotNetBar.BaseItem In CType(DotNetBarMenu.Bars("barMainMenu").Items("mFavorites"), DevComponents.DotNetBar.ButtonItem).SubItems
+                        For Each II As DevComponents.DotNetBar.BaseItem In DotNetBarMenu.Bars("barMainMenu").Items("mFavorites").SubItems
                             .SubItems.Add(II.Clone())
                         Next
                 End Select
@@ -1000,7 +1000,7 @@ Public Class frmMain
 
         ' The browser control is disposed first. Every window except a pop-up then saves its size,
         ' or (0, 0) when maximized, for the next window to use.
-        CType(webBrowser, System.ComponentModel.Component).Dispose()
+        webBrowser.Dispose()
 
         If WindowType <> WindowTypes.Popup Then
             If WindowState = FormWindowState.Maximized Then
