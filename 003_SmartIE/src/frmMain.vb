@@ -973,10 +973,8 @@ Public Class frmMain
         ' A browser size change that did not come from the panel handler becomes the form's client
         ' size. A maximized or minimized window is restored to normal so that size takes effect.
         If Not bolResizingBrowser Then
-            Dim W As Integer = webBrowser.Width
-            Dim H As Integer = webBrowser.Height
             bolResizingBrowser = True
-            Me.ClientSize = New Size(W, H)
+            Me.ClientSize = New Size(webBrowser.Width, webBrowser.Height)
             If WindowState = FormWindowState.Maximized Or WindowState = FormWindowState.Minimized Then WindowState = FormWindowState.Normal
             bolResizingBrowser = False
         End If
