@@ -76,11 +76,11 @@ Partial Public Class clsDocHostUIHandler
     End Sub
 
     Public Function ShowContextMenu(ByVal dwID As Integer, ByRef ppt As mshtml.tagPOINT, ByVal pcmdtReserved As Object, ByVal pdispReserved As Object) As Integer Implements clsIDoc.IDocHostUIHandler.ShowContextMenu
-        ' A due time of 1 and a period of -1 make the timer fire once, on a thread-pool thread,
+        ' A due time of 1 and an infinite period make the timer fire once, on a thread-pool thread,
         ' after this call has already returned to the engine. The engine's tagPOINT is copied into
         ' a System.Drawing.Point here. Because the callback runs off the UI thread, anything it
         ' does to the form must be marshalled to the form's thread.
-        tmrShowContext = New System.Threading.Timer(AddressOf ShowContextMenuOnParent, New Object() {dwID, New Point(ppt.x, ppt.y), pcmdtReserved, pdispReserved}, 1, -1)
+        tmrShowContext = New System.Threading.Timer(AddressOf ShowContextMenuOnParent, New Object() {dwID, New Point(ppt.x, ppt.y), pcmdtReserved, pdispReserved}, 1, Timeout.Infinite)
         ' Returned at once, before the timer fires, whatever the menu id, so the engine's own menu
         ' is suppressed in every case.
         Return clsDocHostUIHandler.S_OK
@@ -105,7 +105,6 @@ Partial Public Class clsDocHostUIHandler
     End Sub
 
     Public Function ShowUI(ByVal dwID As Integer, ByVal pActiveObject As clsIDoc.IOleInPlaceActiveObject, ByVal pCommandTarget As clsIDoc.IOleCommandTarget, ByVal pFrame As clsIDoc.IOleInPlaceFrame, ByVal pDoc As clsIDoc.IOleInPlaceUIWindow) As Integer Implements clsIDoc.IDocHostUIHandler.ShowUI
-        ' 0 is the same value as S_OK.
-        Return 0
+        Return clsDocHostUIHandler.S_OK
     End Function
 End Class

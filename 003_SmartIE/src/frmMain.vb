@@ -291,9 +291,9 @@ Public Class frmMain
     Private Sub cmbAddress_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbAddress.KeyDown
 
         Select Case e.KeyCode
-            ' Key code 13 is Enter; the typed text goes to Navigate unchanged, and BeforeNavigate2
+            ' Enter sends the typed text to Navigate unchanged, and BeforeNavigate2
             ' then checks it.
-            Case 13
+            Case Keys.Enter
                 BrowseTo(cmbAddress.Text)
         End Select
 
@@ -302,7 +302,7 @@ Public Class frmMain
     Private Sub txtGoogleSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtGoogleSearch.KeyDown
 
         Select Case e.KeyCode
-            Case 13
+            Case Keys.Enter
                 ' The query is URL-encoded with spaces as plus signs: "red apples" is sent as
                 ' red+apples, and "a&b" as a%26b.
                 BrowseTo("http://www.google.com/search?sourceid=navclient&ie=UTF-8&oe=UTF-8&q=" & Uri.EscapeDataString(txtGoogleSearch.Text).Replace("%20", "+"))
