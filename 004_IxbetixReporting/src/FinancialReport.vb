@@ -57,7 +57,7 @@ Dim tblTimeUsergroup As DataTable
 
 ' Deposits and withdrawels
 Dim Template As String = "SELECT '{Account Transactions}' AS GroupName, '{Deposits and Withdrawels}' AS SubGroupName, '{%ReplaceWithName%}' AS Name, ' ' AS QTY, 0 AS Tax1, 0 AS Tax2, 0 AS Tax3, " & _
-SQL.GetIf("Sum(%ReplaceWithSum%) IS NULL", "0", "Sum(%ReplaceWithSum%)") & " AS Total FROM(FinancialTransactions) WHERE ((" & SQL.GetDateBetween("FinancialTransactions.Date", StartDate, EndDate) & ") AND FinancialTransactions.PayType<>" & 0 & " AND ((FinancialTransactions.DepositType)=" & 1 & " OR FinancialTransactions.PayType=" & 4 & ")) " & SQLWhereFilter
+SQL.GetIf("Sum(%ReplaceWithSum%) IS NULL", "0", "Sum(%ReplaceWithSum%)") & " AS Total FROM(FinancialTransactions) WHERE ((" & SQL.GetDateBetween("FinancialTransactions.Date", StartDate, EndDate) & ") AND FinancialTransactions.PayType<>" & PaymentMode._0Later & " AND ((FinancialTransactions.DepositType)=" & DepositTypes.MoneyForTime & " OR FinancialTransactions.PayType=" & PaymentMode._4WithdrawFromAccount & ")) " & SQLWhereFilter
 ' The template takes rows with a nonzero pay type that are either deposit type 1 or pay type 4.
 ' Deposits sums only positive amounts and Withdrawels only negative ones, so amounts of +20, -5
 ' and +10 give 30 and -5. With no matching rows the NULL sum becomes 0, and because there is no
@@ -139,9 +139,9 @@ End If
 
 ' Pay types 1, 2 and 3 feed the CashBalance, Payment1Balance and Payment2Balance parameters, each
 ' limited by the same administrator and employee filter.
-Report.SetParameterValue("CashBalance", GetBalanceOfPaymentType(StartDate, EndDate, 1, SQLWhereFilter))
-Report.SetParameterValue("Payment1Balance", GetBalanceOfPaymentType(StartDate, EndDate, 2, SQLWhereFilter))
-Report.SetParameterValue("Payment2Balance", GetBalanceOfPaymentType(StartDate, EndDate, 3, SQLWhereFilter))
+Report.SetParameterValue("CashBalance", GetBalanceOfPaymentType(StartDate, EndDate, PaymentMode._1Cash, SQLWhereFilter))
+Report.SetParameterValue("Payment1Balance", GetBalanceOfPaymentType(StartDate, EndDate, PaymentMode._2Payment1, SQLWhereFilter))
+Report.SetParameterValue("Payment2Balance", GetBalanceOfPaymentType(StartDate, EndDate, PaymentMode._3Payment2, SQLWhereFilter))
 
 
 ' These calls run after every label, the data source and all parameters are set, so they act on
