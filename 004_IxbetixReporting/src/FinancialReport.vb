@@ -43,9 +43,9 @@ If FilterAdministratorID > -1 Then SQLWhereFilter += "AND FinancialTransactions.
 If FilterEmployeeID > -1 Then SQLWhereFilter += "AND FinancialTransactions.EmployeeID=" & FilterEmployeeID & " "
 
 
-Dim Table1 As DataSets.tblFinancialReportDataTable
-Dim tblDepositsWithdrawels As DataTable
-Dim tblDepositsAndWithdrawels As DataTable
+Dim tblFinancialReport As DataSets.tblFinancialReportDataTable
+Dim tblWithdrawels As DataTable
+Dim tblDeposits As DataTable
 Dim tblPaidFromAccountProducts As DataTable
 Dim tblPaidFromAccountOffers As DataTable
 Dim tblPaidFromAccountFixedTime As DataTable
@@ -63,11 +63,11 @@ SQL.GetIf("Sum(%ReplaceWithSum%) IS NULL", "0", "Sum(%ReplaceWithSum%)") & " AS 
 ' and +10 give 30 and -5. With no matching rows the NULL sum becomes 0, and because there is no
 ' GROUP BY each query yields exactly one row.
 Dim SQLQuery As String = Template.Replace("%ReplaceWithName%", "Deposits").Replace("%ReplaceWithSum%", SQL.GetIf("FinancialTransactions.TotalAmount>0", "FinancialTransactions.TotalAmount", "0"))
-' tblDepositsAndWithdrawels receives the Deposits row and tblDepositsWithdrawels the Withdrawels
-' row, and both are added to the table in that order.
-tblDepositsAndWithdrawels = OpenDataTable(SQLQuery)
+' tblDeposits receives the Deposits row and tblWithdrawels the Withdrawels row, and both are
+' added to the table in that order.
+tblDeposits = OpenDataTable(SQLQuery)
 SQLQuery = Template.Replace("%ReplaceWithName%", "Withdrawels").Replace("%ReplaceWithSum%", SQL.GetIf("FinancialTransactions.TotalAmount<0", "FinancialTransactions.TotalAmount", "0"))
-tblDepositsWithdrawels = OpenDataTable(SQLQuery)
+tblWithdrawels = OpenDataTable(SQLQuery)
 
 ' paid from account
 tblPaidFromAccountProducts = OpenDataTable("SELECT '{Paid from Account}' AS GroupName, '{Products}' AS SubGroupName, Products.Name AS Name, Count(FinancialProducts.ID) AS QTY, 0 AS Tax1, 0 AS Tax2, 0 AS Tax3, -Sum(FinancialProducts.TotalPrice) AS Total FROM (Products INNER JOIN FinancialProducts ON Products.ID = FinancialProducts.ProductID) LEFT JOIN FinancialTransactions ON FinancialProducts.TransactionID = FinancialTransactions.ID WHERE ((((" & SQL.GetIf("[TransactionID]=-1", "[FinancialProducts].[DateAdded]", "[FinancialTransactions].[Date]") & ")) Between " & SQL.GetDateTimeSerial(StartDate) & " And " & SQL.GetDateTimeSerial(EndDate) & ") AND ((FinancialProducts.Paid)=4)) " & SQLWhereFilter & " GROUP BY Products.Name")
@@ -97,19 +97,19 @@ tblTimeUsergroup = OpenDataTable("SELECT '{Time}' As GroupName, '' AS SubGroupNa
 ' Every query returns the same eight columns in the same order (GroupName, SubGroupName, Name,
 ' QTY, Tax1, Tax2, Tax3, Total), and AddRows copies them by position. The order of the calls below
 ' is the order of the rows in the table.
-Table1 = New DataSets.tblFinancialReportDataTable
+tblFinancialReport = New DataSets.tblFinancialReportDataTable
 ' The flag fills the last column of each row. It is False for the account transaction rows and the
 ' time-by-usergroup rows, and True for the rest.
-AddRows(tblDepositsAndWithdrawels, Table1, False)
-AddRows(tblDepositsWithdrawels, Table1, False)
-AddRows(tblPaidFromAccountProducts, Table1, True)
-AddRows(tblPaidFromAccountOffers, Table1, True)
-AddRows(tblPaidFromAccountFixedTime, Table1, True)
-AddRows(tblPaidFromAccountPerUsergroup, Table1, True)
-AddRows(tblProducts, Table1, True)
-AddRows(tblOffers, Table1, True)
-AddRows(tblFixedTime, Table1, True)
-AddRows(tblTimeUsergroup, Table1, False)
+AddRows(tblDeposits, tblFinancialReport, False)
+AddRows(tblWithdrawels, tblFinancialReport, False)
+AddRows(tblPaidFromAccountProducts, tblFinancialReport, True)
+AddRows(tblPaidFromAccountOffers, tblFinancialReport, True)
+AddRows(tblPaidFromAccountFixedTime, tblFinancialReport, True)
+AddRows(tblPaidFromAccountPerUsergroup, tblFinancialReport, True)
+AddRows(tblProducts, tblFinancialReport, True)
+AddRows(tblOffers, tblFinancialReport, True)
+AddRows(tblFixedTime, tblFinancialReport, True)
+AddRows(tblTimeUsergroup, tblFinancialReport, False)
 
 Dim Report As New CRFinancialReport
 ' A tax whose name is left blank has its column hidden.
@@ -118,9 +118,9 @@ SetTaxStates(Report, 2, Tax2Name)
 SetTaxStates(Report, 3, Tax3Name)
 
 ' Translate table and report
-ReportHandling.TranslateDataTable(Table1)
+ReportHandling.TranslateDataTable(tblFinancialReport)
 ' The data source is set only after TranslateDataTable has worked on the table.
-Report.SetDataSource(Table1)
+Report.SetDataSource(tblFinancialReport)
 ' When start and end fall on the same calendar day, the long date is shown with short times, for
 ' example 09:00 to 17:00.
 If StartDate.Date = EndDate.Date Then
