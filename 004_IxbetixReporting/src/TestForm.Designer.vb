@@ -25,16 +25,16 @@ Partial Class TestForm
         Me.btnOffers = New System.Windows.Forms.Button
         Me.btnApplications = New System.Windows.Forms.Button
         Me.btnProducts = New System.Windows.Forms.Button
-        Me.Button3 = New System.Windows.Forms.Button
+        Me.btnHistory = New System.Windows.Forms.Button
         Me.radPeriod = New System.Windows.Forms.RadioButton
         Me.radMonthly = New System.Windows.Forms.RadioButton
         Me.radWeekly = New System.Windows.Forms.RadioButton
         Me.radDaily = New System.Windows.Forms.RadioButton
         Me.dttEnd = New System.Windows.Forms.DateTimePicker
         Me.dttStart = New System.Windows.Forms.DateTimePicker
-        Me.Button2 = New System.Windows.Forms.Button
-        Me.Button1 = New System.Windows.Forms.Button
-        Me.Button4 = New System.Windows.Forms.Button
+        Me.btnFinancial = New System.Windows.Forms.Button
+        Me.btnInformative = New System.Windows.Forms.Button
+        Me.btnPersonalLog = New System.Windows.Forms.Button
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -52,20 +52,20 @@ Partial Class TestForm
         '
         'Panel1
         '
-        Me.Panel1.Controls.Add(Me.Button4)
+        Me.Panel1.Controls.Add(Me.btnPersonalLog)
         Me.Panel1.Controls.Add(Me.btnStock)
         Me.Panel1.Controls.Add(Me.btnOffers)
         Me.Panel1.Controls.Add(Me.btnApplications)
         Me.Panel1.Controls.Add(Me.btnProducts)
-        Me.Panel1.Controls.Add(Me.Button3)
+        Me.Panel1.Controls.Add(Me.btnHistory)
         Me.Panel1.Controls.Add(Me.radPeriod)
         Me.Panel1.Controls.Add(Me.radMonthly)
         Me.Panel1.Controls.Add(Me.radWeekly)
         Me.Panel1.Controls.Add(Me.radDaily)
         Me.Panel1.Controls.Add(Me.dttEnd)
         Me.Panel1.Controls.Add(Me.dttStart)
-        Me.Panel1.Controls.Add(Me.Button2)
-        Me.Panel1.Controls.Add(Me.Button1)
+        Me.Panel1.Controls.Add(Me.btnFinancial)
+        Me.Panel1.Controls.Add(Me.btnInformative)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
@@ -108,14 +108,14 @@ Partial Class TestForm
         Me.btnProducts.Text = "Products"
         Me.btnProducts.UseVisualStyleBackColor = True
         '
-        'Button3
+        'btnHistory
         '
-        Me.Button3.Location = New System.Drawing.Point(12, 66)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(75, 23)
-        Me.Button3.TabIndex = 3
-        Me.Button3.Text = "History"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.btnHistory.Location = New System.Drawing.Point(12, 66)
+        Me.btnHistory.Name = "btnHistory"
+        Me.btnHistory.Size = New System.Drawing.Size(75, 23)
+        Me.btnHistory.TabIndex = 3
+        Me.btnHistory.Text = "History"
+        Me.btnHistory.UseVisualStyleBackColor = True
         '
         'radPeriod
         '
@@ -181,32 +181,32 @@ Partial Class TestForm
         Me.dttStart.Size = New System.Drawing.Size(200, 20)
         Me.dttStart.TabIndex = 1
         '
-        'Button2
+        'btnFinancial
         '
-        Me.Button2.Location = New System.Drawing.Point(12, 39)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(75, 23)
-        Me.Button2.TabIndex = 0
-        Me.Button2.Text = "Financial"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnFinancial.Location = New System.Drawing.Point(12, 39)
+        Me.btnFinancial.Name = "btnFinancial"
+        Me.btnFinancial.Size = New System.Drawing.Size(75, 23)
+        Me.btnFinancial.TabIndex = 0
+        Me.btnFinancial.Text = "Financial"
+        Me.btnFinancial.UseVisualStyleBackColor = True
         '
-        'Button1
+        'btnInformative
         '
-        Me.Button1.Location = New System.Drawing.Point(12, 12)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 0
-        Me.Button1.Text = "Informative"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnInformative.Location = New System.Drawing.Point(12, 12)
+        Me.btnInformative.Name = "btnInformative"
+        Me.btnInformative.Size = New System.Drawing.Size(75, 23)
+        Me.btnInformative.TabIndex = 0
+        Me.btnInformative.Text = "Informative"
+        Me.btnInformative.UseVisualStyleBackColor = True
         '
-        'Button4
+        'btnPersonalLog
         '
-        Me.Button4.Location = New System.Drawing.Point(216, 153)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(75, 23)
-        Me.Button4.TabIndex = 7
-        Me.Button4.Text = "Personal Log"
-        Me.Button4.UseVisualStyleBackColor = True
+        Me.btnPersonalLog.Location = New System.Drawing.Point(216, 153)
+        Me.btnPersonalLog.Name = "btnPersonalLog"
+        Me.btnPersonalLog.Size = New System.Drawing.Size(75, 23)
+        Me.btnPersonalLog.TabIndex = 7
+        Me.btnPersonalLog.Text = "Personal Log"
+        Me.btnPersonalLog.UseVisualStyleBackColor = True
         '
         'TestForm
         '
@@ -224,18 +224,18 @@ Partial Class TestForm
     End Sub
     Friend WithEvents CRVDailyReport As CrystalDecisions.Windows.Forms.CrystalReportViewer
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents btnInformative As System.Windows.Forms.Button
+    Friend WithEvents btnFinancial As System.Windows.Forms.Button
     Friend WithEvents dttStart As System.Windows.Forms.DateTimePicker
     Friend WithEvents dttEnd As System.Windows.Forms.DateTimePicker
     Friend WithEvents radMonthly As System.Windows.Forms.RadioButton
     Friend WithEvents radWeekly As System.Windows.Forms.RadioButton
     Friend WithEvents radDaily As System.Windows.Forms.RadioButton
     Friend WithEvents radPeriod As System.Windows.Forms.RadioButton
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents btnHistory As System.Windows.Forms.Button
     Friend WithEvents btnProducts As System.Windows.Forms.Button
     Friend WithEvents btnOffers As System.Windows.Forms.Button
     Friend WithEvents btnApplications As System.Windows.Forms.Button
     Friend WithEvents btnStock As System.Windows.Forms.Button
-    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents btnPersonalLog As System.Windows.Forms.Button
 End Class

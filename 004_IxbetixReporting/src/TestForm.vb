@@ -16,7 +16,7 @@ Public Class TestForm
     ''' Seeds both pickers with a fixed window of exactly 24 hours, from 09:00 one day to 09:00 the
     ''' next, so a report can be generated without first picking dates.
     ''' </summary>
-    Private Sub Form7_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TestForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.dttStart.Value = New Date(2005, 9, 16, 9, 0, 0)
         Me.dttEnd.Value = New Date(2005, 9, 17, 9, 0, 0)
     End Sub
@@ -60,7 +60,7 @@ Public Class TestForm
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnInformative_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInformative.Click
         ' Every handler calls InitiateTest before generating its report.
         ReportHandling.InitiateTest()
 
@@ -97,7 +97,7 @@ Public Class TestForm
         CRVDailyReport.ReportSource = custReport
 
     End Sub
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub btnFinancial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinancial.Click
         ReportHandling.InitiateTest()
 
 
@@ -114,7 +114,7 @@ Public Class TestForm
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub btnHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHistory.Click
         ReportHandling.InitiateTest()
 
         Dim custReport As CRTransactionHistory
@@ -191,7 +191,7 @@ Public Class TestForm
 
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub btnPersonalLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPersonalLog.Click
         ReportHandling.InitiateTest()
 
         Dim custReport As CRPersonalLogReport
