@@ -14,11 +14,11 @@ Public Class ApplicationsReport
         myAdapter = Nothing
 
         Dim Filter As String = ""
-        If CBool(FilterAdministratorID > -1) Then
+        If FilterAdministratorID > -1 Then
             Filter = Filter & " AND FinancialTransactions.AdministratorID=" _
                 & FilterAdministratorID & " "
         End If
-        If CBool(FilterEmployeeID > -1) Then
+        If FilterEmployeeID > -1 Then
             Filter = Filter & " AND FinancialTransactions.EmployeeID=" _
                 & FilterEmployeeID & " "
         End If

@@ -813,7 +813,7 @@ Public Class InformativeReport
                 .Width = 2
                 ' The integer average is scaled the same way as the data: 37 becomes 0.37, so the
                 ' line sits at 37% on the axis.
-                .Value = CDbl(AvgUtilization / 100)
+                .Value = AvgUtilization / 100
                 .ShowLine = True
             End With
             '//////////////////////////////////////////////////////////////////////////////////////////////////////////////
