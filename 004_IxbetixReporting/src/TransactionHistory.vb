@@ -134,16 +134,16 @@ Public Class TransactionHistory
     ''' </summary>
     Friend Shared Sub AddRows(ByVal FromTable As System.Data.DataTable, ByVal ToTable As System.Data.DataTable, ByVal DisplaySubGroups As Boolean)
 
-        Dim row1 As DataRow, row2 As DataRow, i As Integer
+        Dim FromRow As DataRow, ToRow As DataRow, i As Integer
 
-        For Each row1 In FromTable.Rows
-            row2 = ToTable.NewRow
+        For Each FromRow In FromTable.Rows
+            ToRow = ToTable.NewRow
 
             For i = 0 To ToTable.Columns.Count - 1
-                row2(i) = row1(i)
+                ToRow(i) = FromRow(i)
             Next
 
-            ToTable.Rows.Add(row2)
+            ToTable.Rows.Add(ToRow)
         Next
 
     End Sub
